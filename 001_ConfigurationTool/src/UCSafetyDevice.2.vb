@@ -61,7 +61,7 @@ Partial Public Class UCSafetyDevice
         Application.DoEvents()
 
         If m_CommsManager.ActiveDevice.IsConnected = True Then
-            PiDownloadConfiguration()
+            DownloadConfiguration()
             PiDownloadGaugeConfiguration()
         Else
             ' With no device connected, the configuration download is skipped and the screen shows
@@ -108,7 +108,7 @@ Partial Public Class UCSafetyDevice
             lblPointCount.Text = "0"
             TCFlowPoints.Clear()
             m_SafetyDevice.DataLog.Clear()
-            ' All three flags and the save timer are switched off before PiDownloadData starts.
+            ' All three flags and the save timer are switched off before DownloadData starts.
             ' This stops a timer tick from slipping a configuration upload or a poll into the
             ' download stream. Nothing in this handler turns them back on.
             m_GaugeConfigurationCommsEnabled = False 'Don't allow regular uploads while downloading or it will stop the flow in the middle.
@@ -119,7 +119,7 @@ Partial Public Class UCSafetyDevice
             cmdDownloadLog.Enabled = False
             m_frmProgress.prgDownload.Value = 0
             m_frmProgress.Show()
-            PiDownloadData()
+            DownloadData()
         Else
             MsgBox("The logger is currently empty.")
         End If
@@ -130,7 +130,7 @@ Partial Public Class UCSafetyDevice
     End Sub
 
     Private Sub cmdEraseLog_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdEraseLog.Click
-        PiClearLoggedData()
+        ClearLoggedData()
     End Sub
 
     Private Sub cmdBL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBL.Click
@@ -218,7 +218,7 @@ Partial Public Class UCSafetyDevice
         'Disable saves while data is being downloaded to the pc.
         If m_DeviceConfigurationCommsEnabled = True Then
             PiSetDeviceConfigurationValues()
-            PiUploadConfiguration()
+            UploadConfiguration()
         End If
         ' Gauge uploads start disabled and stay off until something sets this flag.
         If m_GaugeConfigurationCommsEnabled = True Then
@@ -234,13 +234,13 @@ Partial Public Class UCSafetyDevice
         lblLogger.Text = m_SafetyDevice.PeriodicData.PointsLogged.ToString & "%"
 
         Select Case m_SafetyDevice.PeriodicData.SystemStatus
-            Case SDRxMessages.eSystemStatus.eAlarmTriggered
+            Case CSafetyDevice.eSystemStatus.Alarm
                 picSystemStatus.BackgroundImage = m_REDLED
                 lblSystemStatus.Text = "Alarm Triggered!"
-            Case SDRxMessages.eSystemStatus.eSystemReady
+            Case CSafetyDevice.eSystemStatus.Ready
                 picSystemStatus.BackgroundImage = m_GREENLED
                 lblSystemStatus.Text = "System Ready"
-            Case SDRxMessages.eSystemStatus.eSystemOffline
+            Case CSafetyDevice.eSystemStatus.Offline
                 picSystemStatus.BackgroundImage = m_GREYLED
                 lblSystemStatus.Text = "Offline"
         End Select

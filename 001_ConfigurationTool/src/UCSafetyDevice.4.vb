@@ -661,7 +661,7 @@ Partial Public Class UCSafetyDevice
 
             m_SafetyDevice.DeviceConfigurationData.IDCLoggingThreshold = CType(frmOptions.nudLoggingThreshold.Value * 10, UShort)
 
-            PiUploadConfiguration()
+            UploadConfiguration()
 
         End If
         frmOptions = Nothing
@@ -720,7 +720,7 @@ Partial Public Class UCSafetyDevice
     ''' data arrives.
     ''' </summary>
     Private Sub PiHandleDeviceConnect()
-        PiDownloadConfiguration()
+        DownloadConfiguration()
         PiDownloadGaugeConfiguration()
 
         grpConfig.Enabled = True
@@ -785,7 +785,7 @@ Partial Public Class UCSafetyDevice
         TCFlowPoints.Add(m_SafetyDevice.DataLog.IDCValues, m_SafetyDevice.DataLog.FlowValues)
         'Prompts the user to save a log file.
         If MsgBox("Would you like to save the data to disc?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            PiSaveLogFile()
+            SaveLoggedData()
         End If
 
         ' After a download, device configuration comms and polling resume, while gauge
