@@ -28,8 +28,12 @@ Public NotInheritable Class TestDevice
         Return File.ReadAllBytes(Path.Combine(Folder, Name))
     End Function
 
+    ''' <summary>
+    ''' Replaces the file whole, as another process would, so that the device never reads half of it.
+    ''' </summary>
     Public Sub Write(ByVal Name As String, ByVal Data() As Byte)
-        File.WriteAllBytes(Path.Combine(Folder, Name), Data)
+        File.WriteAllBytes(Path.Combine(Folder, Name & ".new"), Data)
+        File.Replace(Path.Combine(Folder, Name & ".new"), Path.Combine(Folder, Name), Nothing)
     End Sub
 
     ''' <summary>

@@ -132,8 +132,13 @@ Namespace UsbLibrary
             Return File.ReadAllBytes(Path.Combine(m_Folder, Name))
         End Function
 
+        ''' <summary>
+        ''' Replaces the file whole, so that another process never reads half of it.
+        ''' </summary>
         Private Sub PiWrite(ByVal Name As String, ByVal Data() As Byte)
-            File.WriteAllBytes(Path.Combine(m_Folder, Name), Data)
+            Dim strFile As String = Path.Combine(m_Folder, Name)
+            File.WriteAllBytes(strFile & ".new", Data)
+            File.Replace(strFile & ".new", strFile, Nothing)
         End Sub
 #End Region
 
