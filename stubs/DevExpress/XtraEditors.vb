@@ -46,6 +46,8 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             Me.AutoSize = True
+            ' Its own text colour, not the parent's: the designer makes the gauge group's ForeColor transparent.
+            Me.ForeColor = SystemColors.ControlText
         End Sub
 
         Public ReadOnly Property Appearance As AppearanceObject
@@ -88,6 +90,8 @@ Namespace DevExpress.XtraEditors
             m_Properties = New RadioGroupProperties()
             m_Appearance = m_Properties.Appearance
             m_Items = m_Properties.Items
+            ' Its own text colour, not the parent's: the designer makes the gauge group's ForeColor transparent.
+            Me.ForeColor = SystemColors.ControlText
         End Sub
 
 #Region "Properties"

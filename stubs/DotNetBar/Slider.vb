@@ -33,6 +33,8 @@ Namespace DevComponents.DotNetBar.Controls
 
         Public Sub New()
             Me.SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
+            ' Its own text colour, not the parent's: the designer makes the gauge group's ForeColor transparent.
+            Me.ForeColor = SystemColors.ControlText
         End Sub
 
 #Region "Properties"
