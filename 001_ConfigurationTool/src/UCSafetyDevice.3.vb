@@ -353,7 +353,10 @@ Partial Public Class UCSafetyDevice
             With m_SafetyDevice
 
                 nudGuardTime.Value = .DeviceConfigurationData.GuardTime
-                nudAlarmResetTime.Value = .DeviceConfigurationData.AlarmResetTime
+                ' The disable value (99) is outside the spinner's range: it checks Disable Auto Reset instead.
+                Dim AlarmResetTime As Byte = .DeviceConfigurationData.AlarmResetTime
+                chkDisableReset.Checked = (AlarmResetTime = CSafetyDevice.ALARMRESETDISABLEVALUE)
+                If Not chkDisableReset.Checked Then nudAlarmResetTime.Value = AlarmResetTime
 
                 ' Aux maps directly: invert 1 selects index 1.
                 If .DeviceConfigurationData.AuxInvert = 1 Then

@@ -64,6 +64,21 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub StartShowsADisabledAutoReset()
+        Dim Config() As Byte = m_Device.Read("config")
+        Config(236) = 99
+        m_Device.Write("config", Config)
+        PiStart()
+
+        Assert.True(Uc.chkDisableReset.Checked)
+        Assert.False(Uc.nudAlarmResetTime.Enabled)
+        ' The rest of the configuration is shown too.
+        Assert.Equal(1, Uc.cboLSAlarmOn.SelectedIndex)
+        Assert.Equal(11, Uc.TCUpperLimitLine.Count)
+        Assert.Equal("v1.40", PiSafetyDevice.Version)
+    End Sub
+
+    <Fact>
     Public Sub StartWithoutTheDeviceShowsTheDisconnectedStateUntilItIsFound()
         Environment.SetEnvironmentVariable("SAFETY_DEVICE_DIR", Nothing)
         m_Form = New frmConfigurationTool
