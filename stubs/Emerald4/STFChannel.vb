@@ -8,21 +8,16 @@ Namespace GALRILOR.Emerald4
 
     Public Class STFChannel
 
-#Region "Fields"
-
-        Private m_Name As String
-        Private m_Rate As STFLoggingRates
-        Private m_Units As String
-        Private m_Values As Array
-        Private m_RangeMode As String
-        Private m_Min As Object
-        Private m_Max As Object
-
-#End Region
-
 #Region "Construction"
 
-        Private Sub New()
+        Private Sub New(ByVal name As String, ByVal rate As STFLoggingRates, ByVal units As String, ByVal values As Array, ByVal rangeMode As String, ByVal min As Object, ByVal max As Object)
+            Me.Name = name
+            Me.Rate = rate
+            Me.Units = units
+            Me.Values = values
+            Me.RangeMode = rangeMode
+            Me.Min = min
+            Me.Max = max
         End Sub
 
         ''' <summary>
@@ -30,11 +25,7 @@ Namespace GALRILOR.Emerald4
         ''' values is any one-dimensional array of numbers (CDataLog passes UInt16() and Single()).
         ''' </summary>
         Public Shared Function Create(ByVal name As String, ByVal rate As STFLoggingRates, ByVal units As String, ByVal values As Array, ByVal mode As STFMinMaxMode, ByVal min As Double, ByVal max As Double) As STFChannel
-            Dim c As STFChannel = PiNew(name, rate, units, values)
-            c.m_RangeMode = "auto"
-            c.m_Min = min
-            c.m_Max = max
-            Return c
+            Return New STFChannel(name, rate, units, values, "auto", min, max)
         End Function
 
         ''' <summary>
@@ -42,28 +33,17 @@ Namespace GALRILOR.Emerald4
         ''' none), marked "keepresolution" (002_part passes Single(), Integer() and UInteger()).
         ''' </summary>
         Public Shared Function Create(Of T)(ByVal name As String, ByVal rate As STFLoggingRates, ByVal units As String, ByVal values As T(), ByVal scale As STFScaleMode) As STFChannel
-            Dim c As STFChannel = PiNew(name, rate, units, values)
-            c.m_RangeMode = "keepresolution"
-            c.m_Min = 0
-            c.m_Max = 0
+            Dim min As Object = 0
+            Dim max As Object = 0
             If values.Length > 0 Then
-                c.m_Min = values(0)
-                c.m_Max = values(0)
+                min = values(0)
+                max = values(0)
                 For Each v As T In values
-                    If PiToDouble(v) < PiToDouble(c.m_Min) Then c.m_Min = v
-                    If PiToDouble(v) > PiToDouble(c.m_Max) Then c.m_Max = v
+                    If PiToDouble(v) < PiToDouble(min) Then min = v
+                    If PiToDouble(v) > PiToDouble(max) Then max = v
                 Next
             End If
-            Return c
-        End Function
-
-        Private Shared Function PiNew(ByVal name As String, ByVal rate As STFLoggingRates, ByVal units As String, ByVal values As Array) As STFChannel
-            Dim c As New STFChannel
-            c.m_Name = name
-            c.m_Rate = rate
-            c.m_Units = units
-            c.m_Values = values
-            Return c
+            Return New STFChannel(name, rate, units, values, "keepresolution", min, max)
         End Function
 
         Private Shared Function PiToDouble(ByVal v As Object) As Double
@@ -75,47 +55,13 @@ Namespace GALRILOR.Emerald4
 #Region "Properties (for STFWritter)"
 
         Friend ReadOnly Property Name As String
-            Get
-                Return m_Name
-            End Get
-        End Property
-
         Friend ReadOnly Property Rate As STFLoggingRates
-            Get
-                Return m_Rate
-            End Get
-        End Property
-
         Friend ReadOnly Property Units As String
-            Get
-                Return m_Units
-            End Get
-        End Property
-
         Friend ReadOnly Property Values As Array
-            Get
-                Return m_Values
-            End Get
-        End Property
-
         ''' <summary>"auto" or "keepresolution".</summary>
         Friend ReadOnly Property RangeMode As String
-            Get
-                Return m_RangeMode
-            End Get
-        End Property
-
         Friend ReadOnly Property Min As Object
-            Get
-                Return m_Min
-            End Get
-        End Property
-
         Friend ReadOnly Property Max As Object
-            Get
-                Return m_Max
-            End Get
-        End Property
 
 #End Region
 
