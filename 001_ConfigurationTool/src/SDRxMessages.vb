@@ -71,8 +71,9 @@ Public Class SDRxMessages
             'determines if it's the last packet.
             Offset = CHIDDevice.HID_NUM_DATA_BYTES * (Packet_Number - 1)
             If Packet_Number = Packet_Count Then
-                ' The last packet carries the remainder, so a 150-byte buffer takes 61 + 61 + 28.
-                Count = Buffer.Length Mod CHIDDevice.HID_NUM_DATA_BYTES
+                ' The last packet carries the remainder, so a 150-byte buffer takes 61 + 61 + 28 and
+                ' a 122-byte one 61 + 61.
+                Count = (Buffer.Length - 1) Mod CHIDDevice.HID_NUM_DATA_BYTES + 1
             Else
                 Count = CHIDDevice.HID_NUM_DATA_BYTES
             End If

@@ -127,6 +127,22 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub ProcessRxDataCopiesAWholeLastPacket()
+        Dim oRx As SDRxMessages = New CSafetyDevice().RxMessages
+        Dim Gauge As CSafetyDevice.sGaugeConfigurationData = Nothing
+        AddHandler oRx.MessageReceived, Sub(MessageID, oMessage) Gauge = CType(oMessage, CSafetyDevice.sGaugeConfigurationData)
+        ' A buffer of exactly one packet's data: the single packet is also the last.
+        oRx.m_GaugeConfigurationDataBuffer = New Byte(CHIDDevice.HID_NUM_DATA_BYTES - 1) {}
+        Dim Packet(63) As Byte
+        Packet(0) = SDRxMessages.eRxMessageID.GaugeConfigurationData
+        Packet(1) = 1 : Packet(2) = 1
+        Packet(3) = 100 : Packet(6) = 10
+
+        Assert.True(oRx.ProcessRxData(Packet))
+        Assert.Equal(New Byte() {100, 0, 0, 10}, Gauge.ColorMixType)
+    End Sub
+
+    <Fact>
     Public Sub WriteToARemovedDeviceDisconnects()
         m_Comms = New CCommsManager
         Assert.True(m_Comms.ActiveDevice.IsConnected)
