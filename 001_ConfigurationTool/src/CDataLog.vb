@@ -164,6 +164,8 @@ Public Class CDataLog
             End While
         Catch ex As Exception
             MsgBox("end of file")
+        Finally
+            r.Close()
         End Try
 
     End Sub

@@ -71,6 +71,18 @@ Public Class CDataLogTests
     End Sub
 
     <Fact>
+    Public Sub FromHEXReadsWholeRecordsAndReleasesTheFile()
+        Dim strFile As String = Path.Combine(m_Folder, "log.hex")
+        ' The two records of ToCSVDecodesTimersFlagsAndAlarmSource, and part of a third.
+        File.WriteAllBytes(strFile, New Byte() {250, 0, &HC7, 1, 5, &HC0, 3, &H40, 200, 0, 44, 1, 0, 0, 0, 0, 1, 2})
+        Dim oLog As New CDataLog
+        TestDevice.CloseDialogs(Sub() oLog.FromHEX(strFile, PiCalibration(0, 10)))
+
+        Assert.Equal({"0.000,46,146,250,438,1,2,1,1,50,30,300,5", "0.050,30,130,200,390,0,0,0,0,0,0,300,5"}, PiCSVRows(oLog).Skip(1))
+        File.Open(strFile, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
+    End Sub
+
+    <Fact>
     Public Sub ToSTFWritesEveryChannelAndOneMarkPerLoggingRun()
         Dim oLog As New CDataLog
         Dim Calibration As CSafetyDevice.sDeviceConfigurationData = PiCalibration(0, 10)

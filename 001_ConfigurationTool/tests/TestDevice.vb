@@ -48,6 +48,21 @@ Public NotInheritable Class TestDevice
         Loop
     End Sub
 
+    ''' <summary>
+    ''' Runs Action on this thread and closes each modal window that it opens, as a user would.
+    ''' </summary>
+    Public Shared Sub CloseDialogs(ByVal Action As Action)
+        Using oTimer As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler oTimer.Tick, Sub()
+                                        For Each oForm As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToArray()
+                                            oForm.Close()
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            Action()
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Environment.SetEnvironmentVariable("SAFETY_DEVICE_DIR", Nothing)
         Directory.Delete(Folder, True)
