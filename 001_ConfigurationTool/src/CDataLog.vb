@@ -152,9 +152,9 @@ Public Class CDataLog
         Dim Point As CSafetyDevice.PointPair
         Dim r As New System.IO.BinaryReader(fs)
         Try
-            ' Records are four little-endian UInt16 values (8 bytes). The loop ends only through
-            ' an exception. A trailing partial record is dropped, because Add runs only after all
-            ' four reads.
+            ' Records are four little-endian UInt16 values (8 bytes). The loop ends at the end of
+            ' the file; any other error reaches the caller. A trailing partial record is dropped,
+            ' because Add runs only after all four reads.
             While True
                 Point.Flow = r.ReadUInt16()
                 Point.IDC = r.ReadUInt16()
@@ -162,7 +162,7 @@ Public Class CDataLog
                 Point.ResetTimerFlags = r.ReadUInt16()
                 Me.Add(Point, Calibration)
             End While
-        Catch ex As Exception
+        Catch ex As System.IO.EndOfStreamException
             MsgBox("end of file")
         Finally
             r.Close()
