@@ -192,7 +192,8 @@ Public Class CDataLog
             Dim Injection(i) As Single
             Dim p As CDataLog.m_DataPoint
             Dim n As Integer = 0
-            Dim LastMarkVal As UInt32 = 0
+            ' Before any mark, so that a flag on the first or second sample gives one too.
+            Dim LastMarkVal As Long = -1000
             For Each q As CDataLog.m_DataPoint In m_DataPoints
 
                 p = CType(q, CDataLog.m_DataPoint)

@@ -87,8 +87,8 @@ Public Class CDataLogTests
         Dim oLog As New CDataLog
         Dim Calibration As CSafetyDevice.sDeviceConfigurationData = PiCalibration(0, 10)
         For n As Integer = 0 To 5
-            ' Logging started on samples 2, 3 and 5: the run 2-3 gives one mark.
-            Dim Flags As UShort = If(n = 2 OrElse n = 3 OrElse n = 5, &H8000US, 0US)
+            ' Logging started on samples 0, 2, 3 and 5: the run 2-3 gives one mark.
+            Dim Flags As UShort = If(n = 0 OrElse n = 2 OrElse n = 3 OrElse n = 5, &H8000US, 0US)
             oLog.Add(PiPoint(CUShort(200 + n), CUShort(455 + n), Flags), Calibration)
         Next
         Dim strFile As String = Path.Combine(m_Folder, "log.daq")
@@ -99,7 +99,7 @@ Public Class CDataLogTests
         Assert.Equal({"Injection", "Lower Flow Limit", "Flow", "Upper Flow Limit", "Alarm Status", "Alarm Source", "Calibration Changed", "Alarm Delay Counter", "Alarm Reset Counter", "Alarm Delay Limit", "Alarm Reset Limit"}, Channels)
         Dim FlowValues As String = Lines(Array.IndexOf(Lines, "Channel: Flow") + 5)
         Assert.Equal("Values: 200 201 202 203 204 205", FlowValues)
-        Assert.Equal({"Mark: LoggingStarted 100", "Mark: LoggingStarted 250"}, Lines.Where(Function(s) s.StartsWith("Mark: ")))
+        Assert.Equal({"Mark: LoggingStarted 0", "Mark: LoggingStarted 100", "Mark: LoggingStarted 250"}, Lines.Where(Function(s) s.StartsWith("Mark: ")))
         Assert.Contains("HighFlow = 2,", Lines)
     End Sub
 
