@@ -279,10 +279,10 @@ Partial Public Class UCSafetyDevice
 
         'Make the options dependent upon firmware version installed
         If m_CommsManager.ActiveDevice.Version IsNot Nothing Then
-            ' Only the first character is dropped before parsing, and the rest must parse as a
-            ' number in the current culture or CSng throws. Because versions are compared as
-            ' floats, "1.10" reads as 1.1 and counts as older than 1.3.
-            If CSng(m_CommsManager.ActiveDevice.Version.Substring(1)) >= 1.3F Then
+            ' Only the first character is dropped before parsing, and the rest is read with a
+            ' decimal point whatever the PC's culture. Because versions are compared as floats,
+            ' "1.10" reads as 1.1 and counts as older than 1.3.
+            If Single.Parse(m_CommsManager.ActiveDevice.Version.Substring(1), Globalization.CultureInfo.InvariantCulture) >= 1.3F Then
                 chkDisableReset.Visible = True
             Else
                 chkDisableReset.Visible = False

@@ -70,8 +70,8 @@ Partial Public Class UCSafetyDevice
 
     Private Sub ResetToFactory() Implements IUCDevice.ResetToFactory
         ' The first character of the version string is dropped and the rest is parsed as a
-        ' Single, so "x1.40" gives 1.4. If the rest is not numeric, CSng throws.
-        If (CSng(m_CommsManager.ActiveDevice.Version.Substring(1))) >= 1.4F Then
+        ' Single with a decimal point, so "x1.40" gives 1.4. If the rest is not numeric, Parse throws.
+        If (Single.Parse(m_CommsManager.ActiveDevice.Version.Substring(1), Globalization.CultureInfo.InvariantCulture)) >= 1.4F Then
             If MsgBox("Clicking Yes will reset all device settings back to factory defaults and reboot device." & vbCrLf & _
                     vbCrLf & "Are you sure?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The reset is queued through the comms manager, not sent inline.
