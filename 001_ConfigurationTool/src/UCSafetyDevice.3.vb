@@ -454,7 +454,7 @@ Partial Public Class UCSafetyDevice
 
     End Sub
 
-    Private Sub nudGuardTime_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub nudGuardTime_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudGuardTime.KeyPress
         e.Handled = True
     End Sub
 
@@ -465,7 +465,7 @@ Partial Public Class UCSafetyDevice
     End Sub
 
 
-    Private Sub nudAlarmResetTime_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudGuardTime.KeyPress
+    Private Sub nudAlarmResetTime_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nudAlarmResetTime.KeyPress
         ' Marking each typed character as handled means the value changes only through the spin
         ' buttons.
         e.Handled = True
