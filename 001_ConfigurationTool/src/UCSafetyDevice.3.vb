@@ -458,7 +458,7 @@ Partial Public Class UCSafetyDevice
         e.Handled = True
     End Sub
 
-    Private Sub nudGuardTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudGuardTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudGuardTime.ValueChanged
 
         HideCaret(CType(nudGuardTime.Controls(1).Handle, System.IntPtr))
 
@@ -471,7 +471,7 @@ Partial Public Class UCSafetyDevice
         e.Handled = True
     End Sub
 
-    Private Sub nudAlarmResetTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudGuardTime.ValueChanged
+    Private Sub nudAlarmResetTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudAlarmResetTime.ValueChanged
         HideCaret(CType(nudAlarmResetTime.Controls(1).Handle, System.IntPtr))
     End Sub
 
