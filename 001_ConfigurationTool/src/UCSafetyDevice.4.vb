@@ -334,7 +334,7 @@ Partial Public Class UCSafetyDevice
 
                 Return True
             Case Else
-                Return MyBase.IsInputKey(keyData)
+                Return MyBase.ProcessDialogKey(keyData)
         End Select
     End Function
 
