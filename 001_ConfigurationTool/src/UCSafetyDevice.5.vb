@@ -511,11 +511,11 @@ Partial Public Class UCSafetyDevice
 
         ' The text is drawn straight onto the control's surface and is not kept. The Refresh
         ' above repaints the bar first, and any later repaint removes the text.
-        Using G As Graphics = Target.CreateGraphics
+        Using G As Graphics = Target.CreateGraphics, TextBrush As New SolidBrush(TextColor)
             ' IIf evaluates both branches. Left places the text 5 px in. Centered uses half of
             ' width minus text width, so a width of 200 and text of 60 give 70.
             G.DrawString(Text, TextFont, _
-                New SolidBrush(TextColor), _
+                TextBrush, _
                 New PointF(IIf(Location = ProgressBarTextLocation.Left, 5, Target.Width / 2 - G.MeasureString(Text, TextFont).Width / 2) _
                     , CSng(Target.Height / 2 - G.MeasureString(Text, TextFont).Height / 2)))
         End Using
