@@ -664,6 +664,7 @@ Partial Public Class UCSafetyDevice
             UploadConfiguration()
 
         End If
+        frmOptions.Dispose()
         frmOptions = Nothing
     End Sub
 
