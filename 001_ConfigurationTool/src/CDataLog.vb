@@ -270,7 +270,7 @@ Public Class CDataLog
             ' header
             SW.WriteLine("Time (s),INJ (%),Lower Flow Limit (cc/min),Flow (cc/min),Upper Flow Limit (cc/min),Alarm Status,Alarm Source,Calibration Changed,Logging Started,Alarm Delay Counter (ms),Alarm Reset Counter (ms),Alarm Delay Limit (ms),Alarm Reset Limit (s)")
 
-            Dim TotalSeconds As Single = 0
+            Dim TotalSeconds As Double = 0
 
             For Each Dp In m_DataPoints
 
