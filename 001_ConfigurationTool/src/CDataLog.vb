@@ -264,23 +264,25 @@ Public Class CDataLog
         Try
             Dim Dp As m_DataPoint
             ' FileMode.Create overwrites any existing file.
-            Dim CSVFS As New System.IO.FileStream(FilePath, IO.FileMode.Create, IO.FileAccess.Write)
-            Dim SW As New System.IO.StreamWriter(CSVFS)
+            ' The file is closed whether or not every line is written.
+            Using CSVFS As New System.IO.FileStream(FilePath, IO.FileMode.Create, IO.FileAccess.Write)
+                Dim SW As New System.IO.StreamWriter(CSVFS)
 
-            ' header
-            SW.WriteLine("Time (s),INJ (%),Lower Flow Limit (cc/min),Flow (cc/min),Upper Flow Limit (cc/min),Alarm Status,Alarm Source,Calibration Changed,Logging Started,Alarm Delay Counter (ms),Alarm Reset Counter (ms),Alarm Delay Limit (ms),Alarm Reset Limit (s)")
+                ' header
+                SW.WriteLine("Time (s),INJ (%),Lower Flow Limit (cc/min),Flow (cc/min),Upper Flow Limit (cc/min),Alarm Status,Alarm Source,Calibration Changed,Logging Started,Alarm Delay Counter (ms),Alarm Reset Counter (ms),Alarm Delay Limit (ms),Alarm Reset Limit (s)")
 
-            Dim TotalSeconds As Double = 0
+                Dim TotalSeconds As Double = 0
 
-            For Each Dp In m_DataPoints
+                For Each Dp In m_DataPoints
 
-                ' Log file format
-                ' Time,INJ,LowerFlowLimit,Flow,UpperFlowLimit,AlarmStatus,AlarmSource ,CalibrationChanged,LoggingFlag,AlarmDelayCounter(ms), AlarmResetCounter(ms), AlarmDelayLimit(ms), AlarmResetLimit(sec)
-                SW.WriteLine(TotalSeconds.ToString("F3") & "," & CInt(Dp.IDC).ToString() & "," & Dp.LowerFlowLimit.ToString() & "," & Dp.Flow.ToString() & "," & Dp.UpperFlowLimit.ToString() & "," & Dp.AlarmOnFlag.ToString() & "," & CInt(Dp.AlarmSource).ToString() & "," & Dp.CalibrationChanged.ToString() & "," & Dp.LoggingStarted.ToString() & "," & Dp.AlarmTimer.ToString() & "," & Dp.ResetTimer.ToString() & "," & Dp.AlarmDelayTime.ToString() & "," & Dp.AlarmResetTime.ToString())
-                TotalSeconds = TotalSeconds + 1 / m_INTERNAL_LOG_RATE
-            Next
+                    ' Log file format
+                    ' Time,INJ,LowerFlowLimit,Flow,UpperFlowLimit,AlarmStatus,AlarmSource ,CalibrationChanged,LoggingFlag,AlarmDelayCounter(ms), AlarmResetCounter(ms), AlarmDelayLimit(ms), AlarmResetLimit(sec)
+                    SW.WriteLine(TotalSeconds.ToString("F3") & "," & CInt(Dp.IDC).ToString() & "," & Dp.LowerFlowLimit.ToString() & "," & Dp.Flow.ToString() & "," & Dp.UpperFlowLimit.ToString() & "," & Dp.AlarmOnFlag.ToString() & "," & CInt(Dp.AlarmSource).ToString() & "," & Dp.CalibrationChanged.ToString() & "," & Dp.LoggingStarted.ToString() & "," & Dp.AlarmTimer.ToString() & "," & Dp.ResetTimer.ToString() & "," & Dp.AlarmDelayTime.ToString() & "," & Dp.AlarmResetTime.ToString())
+                    TotalSeconds = TotalSeconds + 1 / m_INTERNAL_LOG_RATE
+                Next
 
-            SW.Close()
+                SW.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
