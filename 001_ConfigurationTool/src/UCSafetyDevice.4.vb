@@ -186,7 +186,7 @@ Partial Public Class UCSafetyDevice
         'Some validation on the point that is being dragged.
         If (m_PointIndex <> -1) And (m_DragPointXValue <> -1) Then
 
-            Dim X As Integer, StringPoint As String = "0"
+            Dim X As Double, StringPoint As String = "0"
 
             'Adjust the limit line values if we need to.
             X = LimitNewYPosition(m_eCurrentDragPointSeries, m_PointIndex, dY)
@@ -227,7 +227,7 @@ Partial Public Class UCSafetyDevice
 
     End Sub
 
-    Private Function LimitNewYPosition(ByVal eSeries As eCurrentDragPointSeries, ByVal index As Integer, ByVal dY As System.Single) As Integer
+    Private Function LimitNewYPosition(ByVal eSeries As eCurrentDragPointSeries, ByVal index As Integer, ByVal dY As System.Single) As Double
 
         Dim dNewYValue As Double
         Dim PixelY As Single
@@ -265,7 +265,6 @@ Partial Public Class UCSafetyDevice
             End If
         End If
 
-        ' The Double is rounded to Integer on return.
         Return dNewYValue
 
     End Function

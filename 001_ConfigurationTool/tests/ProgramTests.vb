@@ -140,13 +140,13 @@ Public Class ProgramTests
         Dim Y As Integer = Uc.TCUpperLimitLine.CalcYPos(3)
         ' Flow units per pixel, over the whole height of the chart, as the program works them out.
         Dim PixelY As Single = CSng(Uc.TChart1.Axes.Left.Maximum / Chart.Height)
-        Dim Expected As Integer = CInt(390 + 20.0F * PixelY)
+        Dim Expected As Double = 390 + CDbl(20.0F * PixelY)
 
         ' Drag the upper limit at 30 % up by 20 pixels.
         PiCall(Chart, GetType(Control), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0))
         PiCall(Chart, GetType(Control), "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, X, Y - 20, 0))
         PiCall(Chart, GetType(Control), "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, X, Y - 20, 0))
-        Assert.Equal(CDbl(Expected), Uc.TCUpperLimitLine.YValues(3))
+        Assert.Equal(Expected, Uc.TCUpperLimitLine.YValues(3))
 
         ' Right moves to the next point, Down lowers it; Tab switches to the lower line, Up raises it.
         For Each Key As Keys In {Keys.Right, Keys.Down, Keys.Tab, Keys.Up}
@@ -163,7 +163,7 @@ Public Class ProgramTests
 
         ' The changed limits are saved to the device.
         TestDevice.WaitFor(Function() PiConfigWord(2 + 4 * 2) = 395 AndAlso PiConfigWord(24 + 4 * 2) = 320, 6000)
-        Assert.Equal(Expected, PiConfigWord(2 + 3 * 2))
+        Assert.Equal(CUShort(Expected), PiConfigWord(2 + 3 * 2))
     End Sub
 
     <Fact>
