@@ -30,7 +30,7 @@ Namespace GALRILOR.Emerald4
 
         ''' <summary>
         ''' A channel whose range is the smallest and largest of its values (0 and 0 when it has
-        ''' none), marked "keepresolution" (002_part passes Single(), Integer() and UInteger()).
+        ''' none), marked "keepresolution" (GALRILORLog passes Single(), Integer() and UInteger()).
         ''' </summary>
         Public Shared Function Create(Of T)(ByVal name As String, ByVal rate As STFLoggingRates, ByVal units As String, ByVal values As T(), ByVal scale As STFScaleMode) As STFChannel
             Dim min As Object = 0

@@ -1,5 +1,5 @@
 ' Stand-in for the enums of the maker's GALRILOR.Emerald4 STF log library, which can't be had
-' here: only the members that ConfigurationTool (CDataLog.ToSTF) and 002_part's
+' here: only the members that ConfigurationTool (CDataLog.ToSTF) and GALRILORLog's
 ' CreateGALRILORLogFile use.
 
 Namespace GALRILOR.Emerald4
@@ -8,7 +8,7 @@ Namespace GALRILOR.Emerald4
 
     ''' <summary>
     ''' A channel's sample rate. The value is the number of samples per second, so any byte can
-    ''' be cast to it (002_part does); STFWritter writes the number.
+    ''' be cast to it (GALRILORLog does); STFWritter writes the number.
     ''' </summary>
     Public Enum STFLoggingRates As Byte
         Hz20 = 20
