@@ -45,7 +45,7 @@ Public Class CHIDDevice
         Dim Rx_Buffer(HID_TOTAL_BYTES - 1) As Byte ' must long enough to hold data sent back
         ' Skips byte 0, the report ID, so oInRep.Buffer must hold at least 65 bytes. A new array
         ' each time lets handlers keep it.
-        Buffer.BlockCopy(oInRep.Buffer, 1, Rx_Buffer, 0, 64)
+        Buffer.BlockCopy(oInRep.Buffer, 1, Rx_Buffer, 0, HID_TOTAL_BYTES)
         RaiseEvent PiDataReceived(Rx_Buffer)
         oInRep = Nothing
     End Sub

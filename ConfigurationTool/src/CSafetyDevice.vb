@@ -350,8 +350,8 @@ Public Class CSafetyDevice
         Dim ipByteCounter As Integer = 0
         Dim PacketCount, PacketIntegerPart, PacketRemainder As Integer
         'Calculate the number of packets to be sent
-        PacketIntegerPart = RawDataBytes.Length \ 61
-        PacketRemainder = RawDataBytes.Length Mod 61
+        PacketIntegerPart = RawDataBytes.Length \ CHIDDevice.HID_NUM_DATA_BYTES
+        PacketRemainder = RawDataBytes.Length Mod CHIDDevice.HID_NUM_DATA_BYTES
         If PacketRemainder > 0 Then
             PacketCount = PacketIntegerPart + 1
         Else
@@ -362,15 +362,15 @@ Public Class CSafetyDevice
         ReDim PackagedData(PacketCount - 1)
         For i = 0 To PacketCount - 1
             ' ReDim zero-fills, so the unused tail of the last packet is sent as zeros.
-            ReDim PackagedData(i)(63)
+            ReDim PackagedData(i)(CHIDDevice.HID_TOTAL_BYTES - 1)
         Next
         For i = 0 To PackagedData.GetUpperBound(0)
-            PackagedData(i)(0) = CByte(MessageID)
+            PackagedData(i)(CHIDDevice.HID_IDX_MESSAGEID) = CByte(MessageID)
             ' The packet number is 1-based and the count follows it. CByte throws
             ' OverflowException past 255 packets, about 15.5 KB of payload.
-            PackagedData(i)(1) = CByte(i + 1)
-            PackagedData(i)(2) = CByte(PacketCount)
-            For j = 3 To 63
+            PackagedData(i)(CHIDDevice.HID_IDX_PACKETNUMBER) = CByte(i + 1)
+            PackagedData(i)(CHIDDevice.HID_IDX_PACKETCOUNT) = CByte(PacketCount)
+            For j = CHIDDevice.HID_IDX_DATASTART To CHIDDevice.HID_TOTAL_BYTES - 1
                 If ipByteCounter > RawDataBytes.GetUpperBound(0) Then Exit For
                 PackagedData(i)(j) = CByte(RawDataBytes(ipByteCounter))
                 ipByteCounter += 1

@@ -414,7 +414,7 @@ Partial Public Class UCSafetyDevice
         'Set the alarm delay time(in seconds)
         If chkDisableReset.Checked Then
             ' Disabling reset sends the fixed value 99 regardless of the spinner.
-            m_SafetyDevice.DeviceConfigurationData.AlarmResetTime = Convert.ToUInt16(99)
+            m_SafetyDevice.DeviceConfigurationData.AlarmResetTime = Convert.ToUInt16(CSafetyDevice.ALARMRESETDISABLEVALUE)
         Else
             m_SafetyDevice.DeviceConfigurationData.AlarmResetTime = Convert.ToUInt16(nudAlarmResetTime.Value)
         End If

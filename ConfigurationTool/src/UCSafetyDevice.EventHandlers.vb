@@ -161,7 +161,7 @@ Partial Public Class UCSafetyDevice
         Dim breakpointCount As Integer = m_SafetyDevice.DeviceConfigurationData.IDCBreakpoints.Length
         ' The axis maximum is set first because each upper limit is copied from it. This puts
         ' every breakpoint's band at 0 to 1000.
-        TChart1.Axes.Left.Maximum = 1000.0
+        TChart1.Axes.Left.Maximum = m_TYPICALMAXDISPLAYEDFLOW
         With m_SafetyDevice
             For i = 0 To breakpointCount - 1
                 .DeviceConfigurationData.LowerFlowLimit(i) = 0
@@ -204,7 +204,7 @@ Partial Public Class UCSafetyDevice
             Label11.Enabled = False
             ' 99 is the value written while reset is disabled. Unchecking writes the spinner value
             ' back instead.
-            m_SafetyDevice.DeviceConfigurationData.AlarmResetTime = Convert.ToUInt16(99)
+            m_SafetyDevice.DeviceConfigurationData.AlarmResetTime = Convert.ToUInt16(CSafetyDevice.ALARMRESETDISABLEVALUE)
 
         Else
             nudAlarmResetTime.Enabled = True
@@ -341,7 +341,7 @@ Partial Public Class UCSafetyDevice
         'Dynamically change the chart size to accomidate the current max.
         If m_SafetyDevice.PeriodicData.FlowRate > TChart1.Axes.Left.Maximum Then
             If m_SafetyDevice.PeriodicData.FlowRate > m_MAXDISPLAYEDFLOW Then
-                TChart1.Axes.Left.Maximum = 2000.0
+                TChart1.Axes.Left.Maximum = m_MAXDISPLAYEDFLOW
             Else
                 TChart1.Axes.Left.Maximum = CInt(m_SafetyDevice.PeriodicData.FlowRate + (m_SafetyDevice.PeriodicData.FlowRate * 0.1))
             End If

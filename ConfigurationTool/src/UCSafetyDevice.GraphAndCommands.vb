@@ -141,13 +141,13 @@ Partial Public Class UCSafetyDevice
                 Exit Sub
             End If
             'set the correct cursor depending on if we are over the upper series or the lower in the clicked segment.
-            If dUpperYDistance < dLowerYDistance And dUpperYDistance < 250 Then
+            If dUpperYDistance < dLowerYDistance And dUpperYDistance < m_MAXCLICKDISTANCE Then
                 m_eCurrentDragPointSeries = eCurrentDragPointSeries.Upper
                 m_DragPointXValue = CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.CalcXPos(iUpperClosestIndex)
                 m_DragPointYValue = CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.CalcYPos(iUpperClosestIndex)
                 m_PointIndex = iUpperClosestIndex
                 Me.Cursor = Cursors.SizeNS
-            ElseIf dUpperYDistance >= dLowerYDistance And dLowerYDistance < 250 Then
+            ElseIf dUpperYDistance >= dLowerYDistance And dLowerYDistance < m_MAXCLICKDISTANCE Then
                 m_eCurrentDragPointSeries = eCurrentDragPointSeries.Lower
                 m_DragPointXValue = CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.CalcXPos(iLowerClosestIndex)
                 m_DragPointYValue = CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.CalcYPos(iLowerClosestIndex)
@@ -361,7 +361,7 @@ Partial Public Class UCSafetyDevice
         If dNewYValue + increment > TCUpperLimitLine.GetVertAxis.Maximum Then
             'We are hitting the top of the graph, do we need to increment the graph, or limit the incrementation of the
             'limit line
-            If TChart1.Axes.Left.Maximum + increment <= 2000 Then
+            If TChart1.Axes.Left.Maximum + increment <= m_MAXDISPLAYEDFLOW Then
                 'increment the graph and the upper limit
                 TChart1.Axes.Left.Maximum += increment
                 TCUpperLimitLine.YValues(index) += increment
@@ -518,7 +518,7 @@ Partial Public Class UCSafetyDevice
 
         ' A flow above 350 and below 2000 sets the axis with 10% headroom, so 500 gives 550.
         ' Anything else, including an empty log, falls back to 350.
-        If MaxFlowRate > 350 And MaxFlowRate < 2000 Then
+        If MaxFlowRate > 350 And MaxFlowRate < m_MAXDISPLAYEDFLOW Then
             TChart1.Axes.Left.Maximum = CInt(MaxFlowRate + (MaxFlowRate * 0.1))
         Else
             TChart1.Axes.Left.Maximum = 350
