@@ -693,7 +693,7 @@ Partial Class UCSafetyDevice
         Me.nudGuardTime.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.nudGuardTime.Increment = New Decimal(New Integer() {50, 0, 0, 0})
         Me.nudGuardTime.Location = New System.Drawing.Point(20, 3)
-        Me.nudGuardTime.Maximum = New Decimal(New Integer() {m_TYPICALMAXDISPLAYEDFLOW, 0, 0, 0})
+        Me.nudGuardTime.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
         Me.nudGuardTime.Minimum = New Decimal(New Integer() {100, 0, 0, 0})
         Me.nudGuardTime.Name = "nudGuardTime"
         Me.nudGuardTime.Size = New System.Drawing.Size(65, 23)
@@ -1297,7 +1297,7 @@ Partial Class UCSafetyDevice
         Me.ArcScaleBackgroundLayerComponent3.ArcScale = Me.ArcScaleComponent3
         Me.ArcScaleBackgroundLayerComponent3.Name = "arcScaleBackgroundLayerComponent7"
         Me.ArcScaleBackgroundLayerComponent3.ShapeType = DevExpress.XtraGauges.Core.Model.BackgroundLayerShapeType.CircularFull180
-        Me.ArcScaleBackgroundLayerComponent3.ZOrder = m_TYPICALMAXDISPLAYEDFLOW
+        Me.ArcScaleBackgroundLayerComponent3.ZOrder = 1000
         '
         'ArcScaleComponent3
         '
@@ -1382,7 +1382,7 @@ Partial Class UCSafetyDevice
         Me.ArcScaleBackgroundLayerComponent1.ArcScale = Me.ArcScaleComponent1
         Me.ArcScaleBackgroundLayerComponent1.Name = "arcScaleBackgroundLayerComponent7"
         Me.ArcScaleBackgroundLayerComponent1.ShapeType = DevExpress.XtraGauges.Core.Model.BackgroundLayerShapeType.CircularFull180
-        Me.ArcScaleBackgroundLayerComponent1.ZOrder = m_TYPICALMAXDISPLAYEDFLOW
+        Me.ArcScaleBackgroundLayerComponent1.ZOrder = 1000
         '
         'ArcScaleComponent1
         '
@@ -1521,7 +1521,7 @@ Partial Class UCSafetyDevice
         Me.ArcScaleBackgroundLayerComponent7.ArcScale = Me.ArcScaleComponent7
         Me.ArcScaleBackgroundLayerComponent7.Name = "arcScaleBackgroundLayerComponent7"
         Me.ArcScaleBackgroundLayerComponent7.ShapeType = DevExpress.XtraGauges.Core.Model.BackgroundLayerShapeType.CircularFull180
-        Me.ArcScaleBackgroundLayerComponent7.ZOrder = m_TYPICALMAXDISPLAYEDFLOW
+        Me.ArcScaleBackgroundLayerComponent7.ZOrder = 1000
         '
         'ArcScaleComponent7
         '
@@ -1602,7 +1602,7 @@ Partial Class UCSafetyDevice
         Me.ArcScaleBackgroundLayerComponent5.ArcScale = Me.ArcScaleComponent5
         Me.ArcScaleBackgroundLayerComponent5.Name = "arcScaleBackgroundLayerComponent7"
         Me.ArcScaleBackgroundLayerComponent5.ShapeType = DevExpress.XtraGauges.Core.Model.BackgroundLayerShapeType.CircularFull180
-        Me.ArcScaleBackgroundLayerComponent5.ZOrder = m_TYPICALMAXDISPLAYEDFLOW
+        Me.ArcScaleBackgroundLayerComponent5.ZOrder = 1000
         '
         'ArcScaleComponent5
         '
@@ -1668,7 +1668,7 @@ Partial Class UCSafetyDevice
         '
         'tmrConfigurationSave
         '
-        Me.tmrConfigurationSave.Interval = m_MAXDISPLAYEDFLOW
+        Me.tmrConfigurationSave.Interval = 2000
         '
         'UCSafetyDevice
         '

@@ -321,7 +321,7 @@ Partial Public Class UCSafetyDevice
                 m_GaugeConfigurationCommsEnabled = False
                 m_DeviceConfigurationCommsEnabled = True
                 m_POLLINGENABLED = True
-                tmrConfigurationSave.Interval = m_TYPICALMAXDISPLAYEDFLOW
+                tmrConfigurationSave.Interval = 1000
 
             Case 1
                 m_GaugeConfigurationCommsEnabled = True

@@ -176,7 +176,7 @@ Partial Public Class UCSafetyDevice
     Private Sub PiConfigureToolTips()
 
         ToolTip1.AutoPopDelay = 5000
-        ToolTip1.InitialDelay = m_TYPICALMAXDISPLAYEDFLOW
+        ToolTip1.InitialDelay = 1000
         ToolTip1.ReshowDelay = 500
         ToolTip1.ShowAlways = True
 
