@@ -68,15 +68,12 @@ Public Class CDataLog
         ' AlarmTimerFlags layout: bits 0-13 are timer counts, bit 14 is calibration changed, bit
         ' 15 is logging started. Masking before the divide makes each flag exactly 0 or 1.
         Convert.AlarmTimer = (pp.AlarmTimerFlags And &H3FFF) * m_ALARM_TIMER_SCALER
-        Dim Bits As UInt16 = (pp.AlarmTimerFlags And &H4000) / 16384
-        Convert.CalibrationChanged = Bits
-        Bits = (pp.AlarmTimerFlags And &H8000) / 32768
-        Convert.LoggingStarted = Bits
+        Convert.CalibrationChanged = (pp.AlarmTimerFlags And &H4000) / 16384
+        Convert.LoggingStarted = (pp.AlarmTimerFlags And &H8000) / 32768
         ' ResetTimerFlags layout: bits 0-12 are timer counts, bits 13-15 are the alarm source
         ' (0-7, only 0-4 named). Example: &H4000 gives source 2, HighFlow.
         Convert.ResetTimer = (pp.ResetTimerFlags And &H1FFF) * m_RESET_TIMER_SCALER
-        Bits = (pp.ResetTimerFlags And &HE000) / 8192
-        Convert.AlarmSource = Bits
+        Convert.AlarmSource = (pp.ResetTimerFlags And &HE000) / 8192
 
         ' Any source other than NoSource counts as alarm on.
         If Convert.AlarmSource <> 0 Then
@@ -190,13 +187,10 @@ Public Class CDataLog
             Dim AlarmDelayLimit(i) As UInt16
             Dim AlarmResetLimit(i) As UInt16
             Dim Injection(i) As Single
-            Dim p As CDataLog.m_DataPoint
             Dim n As Integer = 0
             ' Before any mark, so that a flag on the first or second sample gives one too.
             Dim LastMarkVal As Long = -1000
-            For Each q As CDataLog.m_DataPoint In m_DataPoints
-
-                p = CType(q, CDataLog.m_DataPoint)
+            For Each p As CDataLog.m_DataPoint In m_DataPoints
 
                 Injection(n) = p.IDC
                 ' The UInt16 conversions throw on negative or over-65535 values. The Catch then
@@ -206,9 +200,9 @@ Public Class CDataLog
                 UpperFlowLimit(n) = CType(p.UpperFlowLimit, UInt16)
 
                 If p.AlarmSource <> 0 Then
-                    AlarmStatus(n) = CType(1, UInt16)
+                    AlarmStatus(n) = 1
                 Else
-                    AlarmStatus(n) = CType(0, UInt16)
+                    AlarmStatus(n) = 0
                 End If
 
                 AlarmSource(n) = CType(p.AlarmSource, UInt16)
@@ -222,7 +216,7 @@ Public Class CDataLog
                     ' samples gives one mark.
                     Dim v As Object = n * (1000 / m_INTERNAL_LOG_RATE)
                     Dim m As GALRILOR.Emerald4.STFMark = New GALRILOR.Emerald4.STFMark(GALRILOR.Emerald4.STFMarkType.LoggingStarted, v)
-                    If Math.Abs(CType(m.Milliseconds - LastMarkVal, Long)) > 1000 / m_INTERNAL_LOG_RATE Then
+                    If Math.Abs(m.Milliseconds - LastMarkVal) > 1000 / m_INTERNAL_LOG_RATE Then
                         STF.Marks.Add(m)
                     End If
                     LastMarkVal = m.Milliseconds
@@ -233,7 +227,7 @@ Public Class CDataLog
                 AlarmDelayLimit(n) = CType(p.AlarmDelayTime, UInt16)
                 AlarmResetLimit(n) = CType(p.AlarmResetTime, UInt16)
                 n = n + 1
-            Next q
+            Next p
 
             STF.Channels.Add(GALRILOR.Emerald4.STFChannel.Create("Injection", GALRILOR.Emerald4.STFLoggingRates.Hz20, "fraction:%", Injection, GALRILOR.Emerald4.STFMinMaxMode.Auto, 0.0, 100.0))
             STF.Channels.Add(GALRILOR.Emerald4.STFChannel.Create("Lower Flow Limit", GALRILOR.Emerald4.STFLoggingRates.Hz20, "volume_flow:ml/min", LowerFlowLimit, GALRILOR.Emerald4.STFMinMaxMode.Auto, 0.0, 2000.0))
@@ -308,9 +302,7 @@ Public Class CDataLog
             ' With no points this returns an empty array.
             Dim IDCArray(0 To m_DataPoints.Count - 1) As Single
             Dim i As Integer = 0
-            Dim DP As m_DataPoint
-            For Each q As CDataLog.m_DataPoint In m_DataPoints
-                DP = CType(q, CDataLog.m_DataPoint)
+            For Each DP As m_DataPoint In m_DataPoints
                 IDCArray(i) = DP.IDC
                 i = i + 1
             Next
@@ -322,9 +314,7 @@ Public Class CDataLog
         Get
             Dim FlowArray(0 To m_DataPoints.Count - 1) As Single
             Dim i As Integer = 0
-            Dim DP As m_DataPoint
-            For Each q As CDataLog.m_DataPoint In m_DataPoints
-                DP = CType(q, CDataLog.m_DataPoint)
+            For Each DP As m_DataPoint In m_DataPoints
                 FlowArray(i) = DP.Flow
                 i = i + 1
             Next

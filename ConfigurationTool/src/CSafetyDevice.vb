@@ -372,7 +372,7 @@ Public Class CSafetyDevice
             PackagedData(i)(CHIDDevice.HID_IDX_PACKETCOUNT) = CByte(PacketCount)
             For j = CHIDDevice.HID_IDX_DATASTART To CHIDDevice.HID_TOTAL_BYTES - 1
                 If ipByteCounter > RawDataBytes.GetUpperBound(0) Then Exit For
-                PackagedData(i)(j) = CByte(RawDataBytes(ipByteCounter))
+                PackagedData(i)(j) = RawDataBytes(ipByteCounter)
                 ipByteCounter += 1
             Next j
             '------------------------------------------------------------------------------------------------------------------'

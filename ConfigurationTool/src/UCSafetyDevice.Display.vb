@@ -460,7 +460,7 @@ Partial Public Class UCSafetyDevice
 
     Private Sub nudGuardTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudGuardTime.ValueChanged
 
-        HideCaret(CType(nudGuardTime.Controls(1).Handle, System.IntPtr))
+        HideCaret(nudGuardTime.Controls(1).Handle)
 
     End Sub
 
@@ -472,7 +472,7 @@ Partial Public Class UCSafetyDevice
     End Sub
 
     Private Sub nudAlarmResetTime_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudAlarmResetTime.ValueChanged
-        HideCaret(CType(nudAlarmResetTime.Controls(1).Handle, System.IntPtr))
+        HideCaret(nudAlarmResetTime.Controls(1).Handle)
     End Sub
 
     Private Sub PiSetupTeeChart()

@@ -14,7 +14,7 @@ Partial Public Class UCSafetyDevice
 
     'Upper Limit line has been dragged.
     Private Sub TCDragPointUpper_Drag(ByVal sender As Steema.TeeChart.Tools.DragPoint, ByVal index As Integer) Handles TCDragPointUpper.Drag
-        Dim SeriesDragPoint As Steema.TeeChart.Styles.Series = CType(sender, Steema.TeeChart.Tools.ToolSeries).Series
+        Dim SeriesDragPoint As Steema.TeeChart.Styles.Series = sender.Series
         Dim SeriesLowerLimit As Steema.TeeChart.Styles.Series = TCLowerLimitLine
 
         Dim dNewYValue As Double = SeriesDragPoint.YValues(index)
@@ -37,7 +37,7 @@ Partial Public Class UCSafetyDevice
     'We make sure the dragpoint doesn't go below the
     'lower limit of the graph, or above the upper limit.
     Private Sub TCDragPointLower_Drag(ByVal sender As Steema.TeeChart.Tools.DragPoint, ByVal index As Integer) Handles TCDragPointLower.Drag
-        Dim SeriesDragPoint As Steema.TeeChart.Styles.Series = CType(sender, Steema.TeeChart.Tools.ToolSeries).Series
+        Dim SeriesDragPoint As Steema.TeeChart.Styles.Series = sender.Series
         Dim SeriesUpperLimit As Steema.TeeChart.Styles.Series = TCUpperLimitLine
 
         Dim dNewYValue As Double = SeriesDragPoint.YValues(index)
@@ -119,19 +119,19 @@ Partial Public Class UCSafetyDevice
             Dim iLowerClosestIndex As Integer
 
             'find the x-value of the click
-            dXValue = CType(CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.XScreenToValue(e.X), Integer)
+            dXValue = CType(TCDragPointUpper.Series.XScreenToValue(e.X), Integer)
             'get the index of the segment we just clicked on in the upper series
-            iUpperClosestIndex = XValueToIndex(dXValue, CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series)
+            iUpperClosestIndex = XValueToIndex(dXValue, TCDragPointUpper.Series)
             'get the index of the segment we just clicked on in the lower series
-            dXValue = CType(CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.XScreenToValue(e.X), Integer)
-            iLowerClosestIndex = XValueToIndex(dXValue, CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series)
+            dXValue = CType(TCDragPointLower.Series.XScreenToValue(e.X), Integer)
+            iLowerClosestIndex = XValueToIndex(dXValue, TCDragPointLower.Series)
 
             ' XValueToIndex returns -1 when the click lies outside a limit line's x range, and
             ' then any previous selection is cleared.
             If iLowerClosestIndex <> -1 And iUpperClosestIndex <> -1 Then
                 'Compute the closest distance in y-value to each series at the current mouse location.
-                dUpperYDistance = Math.Abs(CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.YValues(iUpperClosestIndex) - CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.YScreenToValue(e.Y))
-                dLowerYDistance = Math.Abs(CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.YValues(iLowerClosestIndex) - CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.YScreenToValue(e.Y))
+                dUpperYDistance = Math.Abs(TCDragPointUpper.Series.YValues(iUpperClosestIndex) - TCDragPointUpper.Series.YScreenToValue(e.Y))
+                dLowerYDistance = Math.Abs(TCDragPointLower.Series.YValues(iLowerClosestIndex) - TCDragPointLower.Series.YScreenToValue(e.Y))
             Else
                 m_eCurrentDragPointSeries = eCurrentDragPointSeries.None
                 m_DragPointXValue = -1
@@ -143,14 +143,14 @@ Partial Public Class UCSafetyDevice
             'set the correct cursor depending on if we are over the upper series or the lower in the clicked segment.
             If dUpperYDistance < dLowerYDistance And dUpperYDistance < m_MAXCLICKDISTANCE Then
                 m_eCurrentDragPointSeries = eCurrentDragPointSeries.Upper
-                m_DragPointXValue = CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.CalcXPos(iUpperClosestIndex)
-                m_DragPointYValue = CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.CalcYPos(iUpperClosestIndex)
+                m_DragPointXValue = TCDragPointUpper.Series.CalcXPos(iUpperClosestIndex)
+                m_DragPointYValue = TCDragPointUpper.Series.CalcYPos(iUpperClosestIndex)
                 m_PointIndex = iUpperClosestIndex
                 Me.Cursor = Cursors.SizeNS
             ElseIf dUpperYDistance >= dLowerYDistance And dLowerYDistance < m_MAXCLICKDISTANCE Then
                 m_eCurrentDragPointSeries = eCurrentDragPointSeries.Lower
-                m_DragPointXValue = CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.CalcXPos(iLowerClosestIndex)
-                m_DragPointYValue = CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.CalcYPos(iLowerClosestIndex)
+                m_DragPointXValue = TCDragPointLower.Series.CalcXPos(iLowerClosestIndex)
+                m_DragPointYValue = TCDragPointLower.Series.CalcYPos(iLowerClosestIndex)
                 m_PointIndex = iLowerClosestIndex
                 Me.Cursor = Cursors.SizeNS
             Else
@@ -193,26 +193,26 @@ Partial Public Class UCSafetyDevice
 
             If m_eCurrentDragPointSeries = eCurrentDragPointSeries.Upper Then
                 'Update the position of the drag point to be used for the tooltip.
-                m_DragPointXValue = (CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.CalcXPos(m_PointIndex))
+                m_DragPointXValue = TCDragPointUpper.Series.CalcXPos(m_PointIndex)
 
-                m_DragPointYValue = (CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.CalcYPos(m_PointIndex))
+                m_DragPointYValue = TCDragPointUpper.Series.CalcYPos(m_PointIndex)
 
                 'Update the text of the tooltip
-                StringPoint = CType(TCUpperLimitLine.YValues(m_PointIndex), Double).ToString("N0")
+                StringPoint = TCUpperLimitLine.YValues(m_PointIndex).ToString("N0")
 
                 m_strDragPointText = "Upper Flow Limit: " & StringPoint & " (cc/min)"
 
-                CType(TCDragPointUpper, Steema.TeeChart.Tools.ToolSeries).Series.Item(m_PointIndex).Y = X
+                TCDragPointUpper.Series.Item(m_PointIndex).Y = X
             ElseIf m_eCurrentDragPointSeries = eCurrentDragPointSeries.Lower Then
                 'Update the position of the drag point to be used for the tooltip.
-                m_DragPointXValue = CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.CalcXPos(m_PointIndex)
-                m_DragPointYValue = CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.CalcYPos(m_PointIndex)
+                m_DragPointXValue = TCDragPointLower.Series.CalcXPos(m_PointIndex)
+                m_DragPointYValue = TCDragPointLower.Series.CalcYPos(m_PointIndex)
 
                 'Update the text of the tooltip
-                StringPoint = CType(TCLowerLimitLine.YValues(m_PointIndex), Double).ToString("N0")
+                StringPoint = TCLowerLimitLine.YValues(m_PointIndex).ToString("N0")
                 m_strDragPointText = "Lower Flow Limit: " & StringPoint & " (cc/min)"
 
-                CType(TCDragPointLower, Steema.TeeChart.Tools.ToolSeries).Series.Item(m_PointIndex).Y = X
+                TCDragPointLower.Series.Item(m_PointIndex).Y = X
             End If
 
             Dim ptTooltip As New Point(m_DragPointXValue, m_DragPointYValue)
@@ -440,7 +440,7 @@ Partial Public Class UCSafetyDevice
         With m_SafetyDevice
             For iIndex = 0 To BreakPoints - 1
                 If iIndex = 0 Then
-                    LowerIDC = CSng(.DeviceConfigurationData.IDCBreakpoints(iIndex))
+                    LowerIDC = .DeviceConfigurationData.IDCBreakpoints(iIndex)
                     ' Each breakpoint owns the IDC span from the midpoint with its left neighbour
                     ' to the midpoint with its right neighbour. The first and last spans stop at
                     ' their own breakpoint. For example, breakpoints 0, 20 and 60 give spans 0-10,
@@ -448,7 +448,7 @@ Partial Public Class UCSafetyDevice
                     ' needed.
                     UpperIDC = ((CType((.DeviceConfigurationData.IDCBreakpoints(iIndex + 1) - .DeviceConfigurationData.IDCBreakpoints(iIndex)), UShort) / 2) + .DeviceConfigurationData.IDCBreakpoints(iIndex))
                 ElseIf iIndex = (BreakPoints - 1) Then
-                    UpperIDC = CSng(.DeviceConfigurationData.IDCBreakpoints(iIndex))
+                    UpperIDC = .DeviceConfigurationData.IDCBreakpoints(iIndex)
                     LowerIDC = ((CType((.DeviceConfigurationData.IDCBreakpoints(iIndex) - .DeviceConfigurationData.IDCBreakpoints(iIndex - 1)), UShort) / 2) + .DeviceConfigurationData.IDCBreakpoints(iIndex - 1))
                 Else
                     LowerIDC = ((CType((.DeviceConfigurationData.IDCBreakpoints(iIndex) - .DeviceConfigurationData.IDCBreakpoints(iIndex - 1)), UShort) / 2) + .DeviceConfigurationData.IDCBreakpoints(iIndex - 1))
@@ -561,10 +561,10 @@ Partial Public Class UCSafetyDevice
             For iIndex = 0 To .DeviceConfigurationData.LowerFlowLimit.GetUpperBound(0) - 1
                 'First extract the flow and IDC values.
                 'First for the Lower Limit Line
-                fIDC1 = CType(.DeviceConfigurationData.IDCBreakpoints(iIndex), Single)
-                fIDC2 = CType(.DeviceConfigurationData.IDCBreakpoints(iIndex + 1), Single)
-                fFlow1 = CType(.DeviceConfigurationData.LowerFlowLimit(iIndex), Single)
-                fFlow2 = CType(.DeviceConfigurationData.LowerFlowLimit(iIndex + 1), Single)
+                fIDC1 = .DeviceConfigurationData.IDCBreakpoints(iIndex)
+                fIDC2 = .DeviceConfigurationData.IDCBreakpoints(iIndex + 1)
+                fFlow1 = .DeviceConfigurationData.LowerFlowLimit(iIndex)
+                fFlow2 = .DeviceConfigurationData.LowerFlowLimit(iIndex + 1)
 
                 'Now calculate the slope
                 fSlope = (fFlow2 - fFlow1) / (fIDC2 - fIDC1)
@@ -573,8 +573,8 @@ Partial Public Class UCSafetyDevice
                 .DeviceConfigurationData.LowerLimitSlope(iIndex) = fSlope
                 .DeviceConfigurationData.LowerLimitIntercept(iIndex) = fIntercept
 
-                fFlow1 = CType(.DeviceConfigurationData.UpperFlowLimit(iIndex), Single)
-                fFlow2 = CType(.DeviceConfigurationData.UpperFlowLimit(iIndex + 1), Single)
+                fFlow1 = .DeviceConfigurationData.UpperFlowLimit(iIndex)
+                fFlow2 = .DeviceConfigurationData.UpperFlowLimit(iIndex + 1)
 
                 'Now calculate the slope
                 fSlope = (fFlow2 - fFlow1) / (fIDC2 - fIDC1)
