@@ -214,8 +214,7 @@ Public Class CDataLog
                     ' Mark time is n times 50 ms. A mark is added only when it is more than one
                     ' sample from the previous flagged sample, so a run of consecutive flagged
                     ' samples gives one mark.
-                    Dim v As Object = n * (1000 / m_INTERNAL_LOG_RATE)
-                    Dim m As GALRILOR.Emerald4.STFMark = New GALRILOR.Emerald4.STFMark(GALRILOR.Emerald4.STFMarkType.LoggingStarted, v)
+                    Dim m As GALRILOR.Emerald4.STFMark = New GALRILOR.Emerald4.STFMark(GALRILOR.Emerald4.STFMarkType.LoggingStarted, n * (1000 / m_INTERNAL_LOG_RATE))
                     If Math.Abs(m.Milliseconds - LastMarkVal) > 1000 / m_INTERNAL_LOG_RATE Then
                         STF.Marks.Add(m)
                     End If

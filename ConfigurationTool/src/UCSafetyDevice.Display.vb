@@ -512,9 +512,7 @@ Partial Public Class UCSafetyDevice
 
         ' An index of -1 means no point is selected, so no ring is drawn.
         If m_PointIndex <> -1 Then
-            Dim pi As Integer = m_PointIndex
-
-            Dim p As Point = New Point(series.CalcXPos(pi), series.CalcYPos(pi))
+            Dim p As Point = New Point(series.CalcXPos(m_PointIndex), series.CalcYPos(m_PointIndex))
             ' The ring is centred on the selected point and extends the pointer size plus 8 pixels
             ' on each side. A HorizSize of 4 gives a ring 24 wide.
             Dim r As Rectangle = New Rectangle(p.X - series.Pointer.HorizSize - 8,

@@ -186,10 +186,10 @@ Partial Public Class UCSafetyDevice
         'Some validation on the point that is being dragged.
         If (m_PointIndex <> -1) And (m_DragPointXValue <> -1) Then
 
-            Dim X As Double, StringPoint As String = "0"
+            Dim dNewYValue As Double
 
             'Adjust the limit line values if we need to.
-            X = LimitNewYPosition(m_eCurrentDragPointSeries, m_PointIndex, dY)
+            dNewYValue = LimitNewYPosition(m_eCurrentDragPointSeries, m_PointIndex, dY)
 
             If m_eCurrentDragPointSeries = eCurrentDragPointSeries.Upper Then
                 'Update the position of the drag point to be used for the tooltip.
@@ -198,21 +198,18 @@ Partial Public Class UCSafetyDevice
                 m_DragPointYValue = TCDragPointUpper.Series.CalcYPos(m_PointIndex)
 
                 'Update the text of the tooltip
-                StringPoint = TCUpperLimitLine.YValues(m_PointIndex).ToString("N0")
+                m_strDragPointText = "Upper Flow Limit: " & TCUpperLimitLine.YValues(m_PointIndex).ToString("N0") & " (cc/min)"
 
-                m_strDragPointText = "Upper Flow Limit: " & StringPoint & " (cc/min)"
-
-                TCDragPointUpper.Series.Item(m_PointIndex).Y = X
+                TCDragPointUpper.Series.Item(m_PointIndex).Y = dNewYValue
             ElseIf m_eCurrentDragPointSeries = eCurrentDragPointSeries.Lower Then
                 'Update the position of the drag point to be used for the tooltip.
                 m_DragPointXValue = TCDragPointLower.Series.CalcXPos(m_PointIndex)
                 m_DragPointYValue = TCDragPointLower.Series.CalcYPos(m_PointIndex)
 
                 'Update the text of the tooltip
-                StringPoint = TCLowerLimitLine.YValues(m_PointIndex).ToString("N0")
-                m_strDragPointText = "Lower Flow Limit: " & StringPoint & " (cc/min)"
+                m_strDragPointText = "Lower Flow Limit: " & TCLowerLimitLine.YValues(m_PointIndex).ToString("N0") & " (cc/min)"
 
-                TCDragPointLower.Series.Item(m_PointIndex).Y = X
+                TCDragPointLower.Series.Item(m_PointIndex).Y = dNewYValue
             End If
 
             Dim ptTooltip As New Point(m_DragPointXValue, m_DragPointYValue)
@@ -275,9 +272,8 @@ Partial Public Class UCSafetyDevice
 
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
 
-        Dim key As Keys = keyData
         'Move the active point/points to the left or right with the arrow keys
-        Select Case key
+        Select Case keyData
             ' Tab toggles between the two lines. With no line selected it picks the upper line and
             ' takes focus so later arrow keys reach this control. Returning True stops Tab from
             ' moving focus to the next control.
@@ -379,10 +375,9 @@ Partial Public Class UCSafetyDevice
     Private Sub PiShiftSelectedPoint(ByVal index As Integer)
 
 
-        Dim Temp As Integer = m_PointIndex
         ' The bounds come from m_UpperFlowOffsets, so its length must match the number of points
         ' on the limit lines.
-        If Temp + index >= m_UpperFlowOffsets.GetLowerBound(0) And Temp + index <= m_UpperFlowOffsets.GetUpperBound(0) Then
+        If m_PointIndex + index >= m_UpperFlowOffsets.GetLowerBound(0) And m_PointIndex + index <= m_UpperFlowOffsets.GetUpperBound(0) Then
             m_PointIndex += index
         End If
 

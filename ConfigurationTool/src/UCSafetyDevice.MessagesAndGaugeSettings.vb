@@ -371,13 +371,9 @@ Partial Public Class UCSafetyDevice
     End Function
 
     Private Function PiCheckSlidersForPresetColor(ByVal Clr() As Byte) As Boolean
-        Dim retVal As Boolean = False
         ' All four channels must match, including needle intensity. And evaluates every
         ' comparison.
-        If sliderRed.Value = Clr(0) And sliderGreen.Value = Clr(1) And sliderBlue.Value = Clr(2) And sliderNeedle.Value = Clr(3) Then
-            retVal = True
-        End If
-        Return retVal
+        Return sliderRed.Value = Clr(0) And sliderGreen.Value = Clr(1) And sliderBlue.Value = Clr(2) And sliderNeedle.Value = Clr(3)
     End Function
 
 #End Region
@@ -535,10 +531,7 @@ Partial Public Class UCSafetyDevice
             Dim PointX As CSafetyDevice.PointPair = CType(x, CSafetyDevice.PointPair)
             Dim PointY As CSafetyDevice.PointPair = CType(y, CSafetyDevice.PointPair)
 
-            Dim TempCompare As CaseInsensitiveComparer
-            TempCompare = New CaseInsensitiveComparer
-
-            Return TempCompare.Compare(PointX.IDC, PointY.IDC)
+            Return New CaseInsensitiveComparer().Compare(PointX.IDC, PointY.IDC)
 
         End Function
 
