@@ -372,13 +372,13 @@ Partial Public Class UCSafetyDevice
     'shifts the selected point right or left on the x-axis
     'Not actually shifting the point but moving the selected
     'point to the next point in the direction of the arrow key
-    Private Sub PiShiftSelectedPoint(ByVal index As Integer)
+    Private Sub PiShiftSelectedPoint(ByVal iOffset As Integer)
 
 
         ' The bounds come from m_UpperFlowOffsets, so its length must match the number of points
         ' on the limit lines.
-        If m_PointIndex + index >= m_UpperFlowOffsets.GetLowerBound(0) And m_PointIndex + index <= m_UpperFlowOffsets.GetUpperBound(0) Then
-            m_PointIndex += index
+        If m_PointIndex + iOffset >= m_UpperFlowOffsets.GetLowerBound(0) And m_PointIndex + iOffset <= m_UpperFlowOffsets.GetUpperBound(0) Then
+            m_PointIndex += iOffset
         End If
 
     End Sub
@@ -588,14 +588,14 @@ Partial Public Class UCSafetyDevice
     Private Function PiComputeAverageFlow(ByVal PointPairs() As CSafetyDevice.PointPair, ByVal LowerIDC As Double, ByVal UpperIDC As Double) As Double
         Dim AverageFlow As Double
         Dim iCounter As Integer
-        Dim dAverageFlow As Double
+        Dim dTotalFlow As Double
 
         For iIndex As Integer = 0 To PointPairs.GetUpperBound(0)
             ' Bounds are inclusive, so a point exactly on a span midpoint is counted in both
             ' neighbouring spans.
             If PointPairs(iIndex).IDC >= LowerIDC And PointPairs(iIndex).IDC <= UpperIDC Then
                 'Add up the flow values.
-                dAverageFlow += PointPairs(iIndex).Flow
+                dTotalFlow += PointPairs(iIndex).Flow
                 'increment the counter
                 iCounter += 1
 
@@ -605,7 +605,7 @@ Partial Public Class UCSafetyDevice
         'Once we have reached our upper range difference
         'let's average the flow rate.
         If iCounter > 0 Then
-            AverageFlow = dAverageFlow / iCounter
+            AverageFlow = dTotalFlow / iCounter
         Else
             'someone didn't set their IDC limits correctly.
             AverageFlow = 0
