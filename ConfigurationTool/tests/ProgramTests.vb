@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.Reflection
 
 ''' <summary>
-''' The jobs of the program, from its main window, against the device stand-in.
+''' What the program does from its main window, against the device stand-in.
 ''' </summary>
 Public Class ProgramTests
     Implements IDisposable
@@ -255,7 +255,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub MenuItemsReachTheirJobs()
+    Public Sub MenuItemsReachTheDevice()
         PiStart()
         ' Nothing else writes the configuration meanwhile.
         Uc.tmrConfigurationSave.Enabled = False
