@@ -697,81 +697,81 @@ internal partial class Module1
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
 	internal unsafe static bool CreateGALRILORLogFile(sbyte* filePath, global::GALRILORLogLoggingRate loggingRate, sbyte* logNotes, global::tag_GALRILORLogChannel** channels, uint channels_size)
 	{
-		global::tag_GALRILORLogChannel* ptr;
-		ushort num;
-		global::GALRILOR.Emerald4.STFLog sTFLog;
+		global::tag_GALRILORLogChannel* channel;
+		ushort valueCount;
+		global::GALRILOR.Emerald4.STFLog stfLog;
 		int i;
 		int j;
 		int k;
 		string channelName;
 		string units;
-		uint num2;
+		uint channelIndex;
 		try
 		{
 			if (filePath == null)
 			{
 				return false;
 			}
-			sTFLog = new global::GALRILOR.Emerald4.STFLog();
-			sTFLog.Notes = new string(logNotes);
-			global::GALRILOR.Emerald4.STFLoggingRates loggingRate2 = (global::GALRILOR.Emerald4.STFLoggingRates)(byte)loggingRate;
-			num2 = 0u;
-			while (num2 < channels_size)
+			stfLog = new global::GALRILOR.Emerald4.STFLog();
+			stfLog.Notes = new string(logNotes);
+			global::GALRILOR.Emerald4.STFLoggingRates stfLoggingRate = (global::GALRILOR.Emerald4.STFLoggingRates)(byte)loggingRate;
+			channelIndex = 0u;
+			while (channelIndex < channels_size)
 			{
-				ptr = (global::tag_GALRILORLogChannel*)(*(int*)((int)(num2 * 4) + (nint)channels));
-				channelName = new string((sbyte*)(*(int*)ptr));
-				units = new string((sbyte*)(*(int*)((byte*)ptr + 4)));
+				channel = (global::tag_GALRILORLogChannel*)(*(int*)((int)(channelIndex * 4) + (nint)channels));
+				channelName = new string((sbyte*)(*(int*)channel));
+				units = new string((sbyte*)(*(int*)((byte*)channel + 4)));
 				global::System.Diagnostics.Trace.WriteLine(channelName);
-				num = *(ushort*)((byte*)ptr + 12);
-				int num3 = *(int*)((byte*)ptr + 8);
-				switch (num3)
+				valueCount = *(ushort*)((byte*)channel + 12);
+				int dataType = *(int*)((byte*)channel + 8);
+				switch (dataType)
 				{
 				default:
-					if (num3 != 8)
+					if (dataType != 8)
 					{
 						break;
 					}
-					float[] array = new float[num];
-					int* ptr2 = (int*)(*(int*)((byte*)ptr + 16));
+					float[] floatValues = new float[valueCount];
+					int* floatData = (int*)(*(int*)((byte*)channel + 16));
 					k = 0;
-					while (k < num)
+					while (k < valueCount)
 					{
-						array[k] = *(float*)(k * 4 + (nint)ptr2);
+						floatValues[k] = *(float*)(k * 4 + (nint)floatData);
 						k++;
 					}
-					sTFLog.Channels.Add(global::GALRILOR.Emerald4.STFChannel.Create<float>(channelName, loggingRate2, units, array, global::GALRILOR.Emerald4.STFScaleMode.KeepResolution));
+					stfLog.Channels.Add(global::GALRILOR.Emerald4.STFChannel.Create<float>(channelName, stfLoggingRate, units, floatValues, global::GALRILOR.Emerald4.STFScaleMode.KeepResolution));
 					break;
 				case 4:
 				{
-					int[] array2 = new int[num];
-					int* ptr3 = (int*)(*(int*)((byte*)ptr + 16));
+					int[] intValues = new int[valueCount];
+					int* intData = (int*)(*(int*)((byte*)channel + 16));
 					j = 0;
-					while (j < num)
+					while (j < valueCount)
 					{
-						array2[j] = *(int*)(j * 4 + (nint)ptr3);
+						intValues[j] = *(int*)(j * 4 + (nint)intData);
 						j++;
 					}
-					sTFLog.Channels.Add(global::GALRILOR.Emerald4.STFChannel.Create<int>(channelName, loggingRate2, units, array2, global::GALRILOR.Emerald4.STFScaleMode.KeepResolution));
+					stfLog.Channels.Add(global::GALRILOR.Emerald4.STFChannel.Create<int>(channelName, stfLoggingRate, units, intValues, global::GALRILOR.Emerald4.STFScaleMode.KeepResolution));
 					break;
 				}
 				case 5:
 				{
-					uint[] array3 = new uint[num];
-					int* ptr4 = (int*)(*(int*)((byte*)ptr + 16));
+					uint[] uintValues = new uint[valueCount];
+					int* uintData = (int*)(*(int*)((byte*)channel + 16));
 					i = 0;
-					while (i < num)
+					while (i < valueCount)
 					{
-						array3[i] = *(uint*)(i * 4 + (nint)ptr4);
+						uintValues[i] = *(uint*)(i * 4 + (nint)uintData);
 						i++;
 					}
-					sTFLog.Channels.Add(global::GALRILOR.Emerald4.STFChannel.Create<uint>(channelName, loggingRate2, units, array3, global::GALRILOR.Emerald4.STFScaleMode.KeepResolution));
+					stfLog.Channels.Add(global::GALRILOR.Emerald4.STFChannel.Create<uint>(channelName, stfLoggingRate, units, uintValues, global::GALRILOR.Emerald4.STFScaleMode.KeepResolution));
 					break;
 				}
 				}
-				num2++;
+				channelIndex++;
 			}
-			string filePath2 = new string(filePath);
-			return (byte)(global::GALRILOR.Emerald4.STFWritter.WriteToFile(sTFLog, filePath2) ? 1 : 0) != 0;
+			string filePathString = new string(filePath);
+			return (byte)(global::GALRILOR.Emerald4.STFWritter.WriteToFile(stfLog, filePathString) ? 1 : 0) != 0;
 		}
 		catch (global::System.Exception e)
 		{
