@@ -780,32 +780,32 @@ internal partial class Module1
 		}
 	}
 
-	internal unsafe static void sy(global::GALRILOR.Emerald4.ManagedStringWrapper* h)
+	internal unsafe static void ManagedStringWrapperDestroy(global::GALRILOR.Emerald4.ManagedStringWrapper* h)
 	{
-		uint num = (uint)(*(int*)h);
-		if (num != 0)
+		uint buffer = (uint)(*(int*)h);
+		if (buffer != 0)
 		{
-			delete((void*)num);
+			delete((void*)buffer);
 			*(int*)h = 0;
 		}
 	}
 
-	internal unsafe static sbyte* sz(global::GALRILOR.Emerald4.ManagedStringWrapper* h)
+	internal unsafe static sbyte* ManagedStringWrapperCStr(global::GALRILOR.Emerald4.ManagedStringWrapper* h)
 	{
 		return (sbyte*)(*(int*)h);
 	}
 
-	internal unsafe static global::emrld.Handle* ta(global::emrld.Handle* p, void* h)
+	internal unsafe static global::emrld.Handle* HandleInit(global::emrld.Handle* handle, void* rawHandle)
 	{
-		*(int*)p = (int)h;
-		return p;
+		*(int*)handle = (int)rawHandle;
+		return handle;
 	}
 
 	internal unsafe static void tb(global::emrld.Handle* h)
 	{
-		uint num = (uint)(*(int*)h);
+		uint rawHandle = (uint)(*(int*)h);
 		int result;
-		if (num != 0 && num != uint.MaxValue)
+		if (rawHandle != 0 && rawHandle != uint.MaxValue)
 		{
 			result = 1;
 		}
@@ -815,16 +815,16 @@ internal partial class Module1
 		}
 		if ((byte)result != 0)
 		{
-			CloseHandle((void*)num);
+			CloseHandle((void*)rawHandle);
 		}
 		*(int*)h = -1;
 	}
 
 	internal unsafe static void tc(global::emrld.Handle* h)
 	{
-		uint num = (uint)(*(int*)h);
+		uint rawHandle = (uint)(*(int*)h);
 		int result;
-		if (num != 0 && num != uint.MaxValue)
+		if (rawHandle != 0 && rawHandle != uint.MaxValue)
 		{
 			result = 1;
 		}
@@ -834,18 +834,18 @@ internal partial class Module1
 		}
 		if ((byte)result != 0)
 		{
-			CloseHandle((void*)num);
+			CloseHandle((void*)rawHandle);
 		}
 		*(int*)h = -1;
 	}
 
-	internal unsafe static void td(global::emrld.Handle* p, void* h)
+	internal unsafe static void HandleReset(global::emrld.Handle* handle, void* newHandle)
 	{
-		uint num = (uint)(*(int*)p);
-		if ((int)num != (nint)h)
+		uint currentHandle = (uint)(*(int*)handle);
+		if ((int)currentHandle != (nint)newHandle)
 		{
 			int result;
-			if (num != 0 && num != uint.MaxValue)
+			if (currentHandle != 0 && currentHandle != uint.MaxValue)
 			{
 				result = 1;
 			}
@@ -855,23 +855,23 @@ internal partial class Module1
 			}
 			if ((byte)result != 0)
 			{
-				CloseHandle((void*)num);
+				CloseHandle((void*)currentHandle);
 			}
-			*(int*)p = (int)h;
+			*(int*)handle = (int)newHandle;
 		}
 	}
 
-	internal unsafe static void* te(global::emrld.Handle* h)
+	internal unsafe static void* HandleGet(global::emrld.Handle* h)
 	{
 		return (void*)(*(int*)h);
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal unsafe static bool tf(global::emrld.Handle* h)
+	internal unsafe static bool HandleIsValid(global::emrld.Handle* h)
 	{
 		int result;
-		uint num = (uint)(*(int*)h);
-		if (num != 0 && num != uint.MaxValue)
+		uint rawHandle = (uint)(*(int*)h);
+		if (rawHandle != 0 && rawHandle != uint.MaxValue)
 		{
 			result = 1;
 		}
@@ -887,13 +887,13 @@ internal partial class Module1
 		return _Where;
 	}
 
-	internal unsafe static global::std._Iterator_base* tg(global::std._Iterator_base* h)
+	internal unsafe static global::std._Iterator_base* IteratorBaseInit(global::std._Iterator_base* h)
 	{
 		*(int*)h = 0;
 		return h;
 	}
 
-	internal unsafe static global::EmeraldPathNode* th(global::EmeraldPathNode* h)
+	internal unsafe static global::EmeraldPathNode* EmeraldPathNodeInit(global::EmeraldPathNode* h)
 	{
 		*(short*)h = 0;
 		*(int*)((byte*)h + 4) = 0;
@@ -909,12 +909,12 @@ internal partial class Module1
 	{
 	}
 
-	internal unsafe static void tr(global::emrld.DllWrapperPrivate* h)
+	internal unsafe static void DllWrapperPrivateDtor(global::emrld.DllWrapperPrivate* h)
 	{
-		uint num = (uint)(*(int*)h);
-		if (num != 0)
+		uint hModule = (uint)(*(int*)h);
+		if (hModule != 0)
 		{
-			FreeLibrary((global::HINSTANCE__*)num);
+			FreeLibrary((global::HINSTANCE__*)hModule);
 		}
 	}
 
@@ -1031,7 +1031,7 @@ internal partial class Module1
 		aav(h, dst);
 	}
 
-	internal unsafe static global::emrld.fq* aax(global::emrld.fq* h, global::emrld.DllWrapperPrivate* p)
+	internal unsafe static global::emrld.fq* RefCountedPtrInit(global::emrld.fq* h, global::emrld.DllWrapperPrivate* p)
 	{
 		*(int*)h = (int)p;
 		*(int*)((byte*)h + 4) = 0;
@@ -1204,7 +1204,7 @@ internal partial class Module1
 		return (byte*)((int)_Pos + *(int*)((byte*)h + 4));
 	}
 
-	internal unsafe static int* abu(global::emrld.fq* h)
+	internal unsafe static int* RefCountedPtrGetCount(global::emrld.fq* h)
 	{
 		return (int*)(*(int*)((byte*)h + 4));
 	}
@@ -1454,14 +1454,14 @@ internal partial class Module1
 		return h;
 	}
 
-	internal unsafe static void* acw(global::emrld.DllWrapperPrivate* h, uint p)
+	internal unsafe static void* DllWrapperPrivateDeletingDtor(global::emrld.DllWrapperPrivate* h, uint flags)
 	{
-		uint num = (uint)(*(int*)h);
-		if (num != 0)
+		uint hModule = (uint)(*(int*)h);
+		if (hModule != 0)
 		{
-			FreeLibrary((global::HINSTANCE__*)num);
+			FreeLibrary((global::HINSTANCE__*)hModule);
 		}
-		if ((p & 1) != 0)
+		if ((flags & 1) != 0)
 		{
 			delete(h);
 		}
