@@ -1,7 +1,7 @@
 internal partial class Module1
 {
 	[global::System.Runtime.CompilerServices.FixedAddressValueType]
-	internal static int gr;
+	internal static int unloadHandlerOnceFlag;
 
 	[global::System.Runtime.CompilerServices.FixedAddressValueType]
 	internal static global::b.Progress.State gu;
@@ -317,7 +317,7 @@ internal partial class Module1
 	public unsafe static extern int CloseHandle(void* p0);
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal static bool pz()
+	internal static bool IsInDllMain()
 	{
 		int result;
 		if (__native_dllmain_reason == uint.MaxValue)
@@ -332,19 +332,19 @@ internal partial class Module1
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal static bool qa()
+	internal static bool IsInProcessAttach()
 	{
 		return (byte)((__native_dllmain_reason == 1) ? 1 : 0) != 0;
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal static bool qb()
+	internal static bool IsInProcessDetach()
 	{
 		return (byte)((__native_dllmain_reason == 0) ? 1 : 0) != 0;
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal static bool qc()
+	internal static bool IsInVcclrit()
 	{
 		int result;
 		if (__native_vcclrit_reason == uint.MaxValue)
@@ -431,9 +431,9 @@ internal partial class Module1
 		hb = 0;
 	}
 
-	internal static void ql()
+	internal static void ResetUnloadHandlerOnceFlag()
 	{
-		gr = 0;
+		unloadHandlerOnceFlag = 0;
 	}
 
 	internal static void qm()
@@ -461,25 +461,25 @@ internal partial class Module1
 		gu = default(global::b.Progress.State);
 	}
 
-	internal unsafe static void qs(global::b.LanguageSupport* h)
+	internal unsafe static void InitializeDefaultAppDomain(global::b.LanguageSupport* h)
 	{
-		ri((e*)h, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
+		GcHandleSetString((e*)h, "The C++ module failed to load while attempting to initialize the default appdomain.\n");
 		qj();
 	}
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
-	internal unsafe static void qw(global::b.LanguageSupport* h)
+	internal unsafe static void RegisterUnloadEvents(global::b.LanguageSupport* h)
 	{
-		ri((e*)h, "The C++ module failed to load during registration for the unload events.\n");
-		ajl(rb);
+		GcHandleSetString((e*)h, "The C++ module failed to load during registration for the unload events.\n");
+		ajl(OnUnloadEvent);
 	}
 
-	internal static void qy()
+	internal static void InvokeAppExitCallback()
 	{
 		_app_exit_callback();
 	}
 
-	internal unsafe static int qz(void* cookie)
+	internal unsafe static int RunExitCallbackAndCleanup(void* cookie)
 	{
 		_exit_callback();
 		hj = false;
@@ -495,9 +495,9 @@ internal partial class Module1
 
 	[global::System.Runtime.ConstrainedExecution.ReliabilityContractAttribute(global::System.Runtime.ConstrainedExecution.Consistency.WillNotCorruptState, global::System.Runtime.ConstrainedExecution.Cer.Success)]
 	[global::System.Runtime.ConstrainedExecution.PrePrepareMethodAttribute]
-	internal static void rb(object source, global::System.EventArgs arguments)
+	internal static void OnUnloadEvent(object source, global::System.EventArgs arguments)
 	{
-		if (hb != 0 && global::System.Threading.Interlocked.Exchange(ref gr, 1) == 0)
+		if (hb != 0 && global::System.Threading.Interlocked.Exchange(ref unloadHandlerOnceFlag, 1) == 0)
 		{
 			bool result = global::System.Threading.Interlocked.Decrement(ref hm) == 0;
 			_app_exit_callback();
@@ -510,12 +510,12 @@ internal partial class Module1
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
 	[global::System.Runtime.ConstrainedExecution.ReliabilityContractAttribute(global::System.Runtime.ConstrainedExecution.Consistency.WillNotCorruptState, global::System.Runtime.ConstrainedExecution.Cer.Success)]
-	internal unsafe static void rc(global::b.LanguageSupport* h, global::System.Exception innerException)
+	internal unsafe static void CleanupOnInitFailure(global::b.LanguageSupport* h, global::System.Exception innerException)
 	{
 		try
 		{
 			bool result = (byte)((global::System.Threading.Interlocked.Decrement(ref hm) == 0) ? 1 : 0) != 0;
-			qy();
+			InvokeAppExitCallback();
 			if ((byte)(result ? 1 : 0) != 0)
 			{
 				ra();
@@ -529,13 +529,13 @@ internal partial class Module1
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
 	[global::System.Runtime.ConstrainedExecution.ReliabilityContractAttribute(global::System.Runtime.ConstrainedExecution.Consistency.WillNotCorruptState, global::System.Runtime.ConstrainedExecution.Cer.Success)]
-	internal unsafe static void rd(global::b.LanguageSupport* h)
+	internal unsafe static void LanguageSupportInitialize(global::b.LanguageSupport* h)
 	{
 		bool isWrappedExceptionOnUnload = false;
 		global::System.Runtime.CompilerServices.RuntimeHelpers.PrepareConstrainedRegions();
 		try
 		{
-			ri((e*)h, "The C++ module failed to load.\n");
+			GcHandleSetString((e*)h, "The C++ module failed to load.\n");
 			global::System.Runtime.CompilerServices.RuntimeHelpers.PrepareConstrainedRegions();
 			try
 			{
@@ -551,25 +551,25 @@ internal partial class Module1
 		{
 			if (isWrappedExceptionOnUnload)
 			{
-				rc(h, innerException);
+				CleanupOnInitFailure(h, innerException);
 			}
-			aji(rj((e*)h), innerException);
+			aji(GcHandleGetString((e*)h), innerException);
 		}
 	}
 
-	internal unsafe static global::b.LanguageSupport* re(global::b.LanguageSupport* h)
+	internal unsafe static global::b.LanguageSupport* LanguageSupportCtor(global::b.LanguageSupport* h)
 	{
-		rg((e*)h);
+		GcHandleAlloc((e*)h);
 		return h;
 	}
 
-	internal unsafe static void rf(global::b.LanguageSupport* h)
+	internal unsafe static void LanguageSupportDtor(global::b.LanguageSupport* h)
 	{
-		rh((e*)h);
+		GcHandleFree((e*)h);
 	}
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
-	internal unsafe static e* rg(e* h)
+	internal unsafe static e* GcHandleAlloc(e* h)
 	{
 		global::System.IntPtr intPtr = (nint)global::System.Runtime.InteropServices.GCHandle.Alloc(null);
 		*(int*)h = (int)intPtr.ToPointer();
@@ -577,7 +577,7 @@ internal partial class Module1
 	}
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
-	internal unsafe static void rh(e* h)
+	internal unsafe static void GcHandleFree(e* h)
 	{
 		nint value = new global::System.IntPtr(*(int*)h);
 		global::System.Runtime.InteropServices.GCHandle gCHandle = (global::System.Runtime.InteropServices.GCHandle)value;
@@ -586,7 +586,7 @@ internal partial class Module1
 	}
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
-	internal unsafe static e* ri(e* h, string t)
+	internal unsafe static e* GcHandleSetString(e* h, string t)
 	{
 		nint value = new global::System.IntPtr(*(int*)h);
 		global::System.Runtime.InteropServices.GCHandle gCHandle = (global::System.Runtime.InteropServices.GCHandle)value;
@@ -594,7 +594,7 @@ internal partial class Module1
 		return h;
 	}
 
-	internal unsafe static string rj(e* h)
+	internal unsafe static string GcHandleGetString(e* h)
 	{
 		nint value = new global::System.IntPtr(*(int*)h);
 		global::System.Runtime.InteropServices.GCHandle gCHandle = (global::System.Runtime.InteropServices.GCHandle)value;
@@ -667,15 +667,15 @@ internal partial class Module1
 	}
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
-	internal static global::System.ModuleHandle rz()
+	internal static global::System.ModuleHandle GetThisModuleHandle()
 	{
 		return typeof(global::b.ThisModule).Module.ModuleHandle;
 	}
 
 	[global::System.Diagnostics.DebuggerStepThroughAttribute]
-	internal unsafe static delegate*<void*> sa(delegate*<void*> methodToken)
+	internal unsafe static delegate*<void*> ResolveMethodTokenToFunctionPointer(delegate*<void*> methodToken)
 	{
-		global::System.IntPtr functionPointer = rz().ResolveMethodHandle((int)methodToken).GetFunctionPointer();
+		global::System.IntPtr functionPointer = GetThisModuleHandle().ResolveMethodHandle((int)methodToken).GetFunctionPointer();
 		return (delegate*<void*>)functionPointer.ToPointer();
 	}
 
@@ -684,12 +684,12 @@ internal partial class Module1
 		return SendMessageW(hWnd, Msg, wParam, lParam);
 	}
 
-	internal unsafe static sbyte* sg(global::std.logic_error* h)
+	internal unsafe static sbyte* LogicErrorWhat(global::std.logic_error* h)
 	{
 		return ajp((global::std.ax*)((byte*)h + 12));
 	}
 
-	internal unsafe static sbyte* sn(global::std.runtime_error* h)
+	internal unsafe static sbyte* RuntimeErrorWhat(global::std.runtime_error* h)
 	{
 		return ajp((global::std.ax*)((byte*)h + 12));
 	}
