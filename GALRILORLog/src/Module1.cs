@@ -1060,7 +1060,7 @@ internal partial class Module1
 		return (global::emrld.DllWrapperPrivate*)(*(int*)h);
 	}
 
-	internal unsafe static global::std.ai* abc(global::std.bw* h, global::std.ai* p)
+	internal unsafe static global::std.ai* PathNodeVectorBegin(global::std.bw* h, global::std.ai* p)
 	{
 		global::EmeraldPathNode* ptr = (global::EmeraldPathNode*)(*(int*)((byte*)h + 4));
 		*(int*)p = 0;
@@ -1090,7 +1090,7 @@ internal partial class Module1
 		abh(h, _Newsize, 0);
 	}
 
-	internal unsafe static sbyte* abi(global::std.fr* h, uint _Pos)
+	internal unsafe static sbyte* SByteVectorAt(global::std.fr* h, uint _Pos)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2 = *(int*)((byte*)h + 8) - (int)num;
@@ -1101,7 +1101,7 @@ internal partial class Module1
 		return (sbyte*)((int)_Pos + *(int*)((byte*)h + 4));
 	}
 
-	internal unsafe static global::std.fs* abk(global::std.fs* h)
+	internal unsafe static global::std.fs* UShortVectorInit(global::std.fs* h)
 	{
 		*(int*)((byte*)h + 4) = 0;
 		*(int*)((byte*)h + 8) = 0;
@@ -1126,7 +1126,7 @@ internal partial class Module1
 		abm(h, _Newsize, 0);
 	}
 
-	internal unsafe static ushort* abn(global::std.fs* h, uint _Pos)
+	internal unsafe static ushort* UShortVectorAt(global::std.fs* h, uint _Pos)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2 = (*(int*)((byte*)h + 8) - (int)num) >> 1;
@@ -1137,7 +1137,7 @@ internal partial class Module1
 		return (ushort*)((int)(_Pos * 2) + *(int*)((byte*)h + 4));
 	}
 
-	internal unsafe static global::std.ft* abo(global::std.ft* h)
+	internal unsafe static global::std.ft* ByteVectorInit(global::std.ft* h)
 	{
 		*(int*)((byte*)h + 4) = 0;
 		*(int*)((byte*)h + 8) = 0;
@@ -1162,7 +1162,7 @@ internal partial class Module1
 		abq(h, _Newsize, 0);
 	}
 
-	internal unsafe static uint abr(global::std.ft* h)
+	internal unsafe static uint ByteVectorSize(global::std.ft* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
@@ -1178,7 +1178,7 @@ internal partial class Module1
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal unsafe static bool abs(global::std.ft* h)
+	internal unsafe static bool ByteVectorEmpty(global::std.ft* h)
 	{
 		int result;
 		uint num = (uint)(*(int*)((byte*)h + 4));
@@ -1193,7 +1193,7 @@ internal partial class Module1
 		return (byte)result != 0;
 	}
 
-	internal unsafe static byte* abt(global::std.ft* h, uint _Pos)
+	internal unsafe static byte* ByteVectorAt(global::std.ft* h, uint _Pos)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2 = *(int*)((byte*)h + 8) - (int)num;
@@ -1209,7 +1209,7 @@ internal partial class Module1
 		return (int*)(*(int*)((byte*)h + 4));
 	}
 
-	internal unsafe static uint abx(global::std.bw* h)
+	internal unsafe static uint PathNodeVectorCapacity(global::std.bw* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
@@ -1224,7 +1224,7 @@ internal partial class Module1
 		return (uint)num2;
 	}
 
-	internal unsafe static global::std.ai* aby(global::std.bw* h, global::std.ai* p)
+	internal unsafe static global::std.ai* PathNodeVectorEnd(global::std.bw* h, global::std.ai* p)
 	{
 		global::EmeraldPathNode* ptr = (global::EmeraldPathNode*)(*(int*)((byte*)h + 8));
 		*(int*)p = 0;
@@ -1237,7 +1237,7 @@ internal partial class Module1
 		return p;
 	}
 
-	internal unsafe static uint abz(global::std.bw* h)
+	internal unsafe static uint PathNodeVectorSize(global::std.bw* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
@@ -1274,7 +1274,7 @@ internal partial class Module1
 		return (*(int*)((byte*)h + 4) - *(int*)((byte*)_Right + 4)) >> 3;
 	}
 
-	internal unsafe static global::std.fl* acg(global::std.fr* h, global::std.fl* p)
+	internal unsafe static global::std.fl* SByteVectorEnd(global::std.fr* h, global::std.fl* p)
 	{
 		sbyte* ptr = (sbyte*)(*(int*)((byte*)h + 8));
 		*(int*)p = 0;
@@ -1287,7 +1287,7 @@ internal partial class Module1
 		return p;
 	}
 
-	internal unsafe static uint ach(global::std.fr* h)
+	internal unsafe static uint SByteVectorSize(global::std.fr* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
@@ -1303,7 +1303,7 @@ internal partial class Module1
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal unsafe static bool aci(global::std.fr* h, uint _Capacity)
+	internal unsafe static bool SByteVectorAllocate(global::std.fr* h, uint _Capacity)
 	{
 		*(int*)((byte*)h + 4) = 0;
 		*(int*)((byte*)h + 8) = 0;
@@ -1341,7 +1341,7 @@ internal partial class Module1
 		return h;
 	}
 
-	internal unsafe static uint acl(global::std.fs* h)
+	internal unsafe static uint UShortVectorSize(global::std.fs* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
@@ -1357,7 +1357,7 @@ internal partial class Module1
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal unsafe static bool acm(global::std.fs* h, uint _Capacity)
+	internal unsafe static bool UShortVectorAllocate(global::std.fs* h, uint _Capacity)
 	{
 		*(int*)((byte*)h + 4) = 0;
 		*(int*)((byte*)h + 8) = 0;
@@ -1406,7 +1406,7 @@ internal partial class Module1
 	}
 
 	[return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.U1)]
-	internal unsafe static bool acq(global::std.ft* h, uint _Capacity)
+	internal unsafe static bool ByteVectorAllocate(global::std.ft* h, uint _Capacity)
 	{
 		*(int*)((byte*)h + 4) = 0;
 		*(int*)((byte*)h + 8) = 0;
@@ -1533,7 +1533,7 @@ internal partial class Module1
 		return (byte)result2 != 0;
 	}
 
-	internal unsafe static global::std.fl* adh(global::std.fr* h, global::std.fl* p)
+	internal unsafe static global::std.fl* SByteVectorBegin(global::std.fr* h, global::std.fl* p)
 	{
 		sbyte* ptr = (sbyte*)(*(int*)((byte*)h + 4));
 		*(int*)p = 0;
@@ -1555,7 +1555,7 @@ internal partial class Module1
 	{
 	}
 
-	internal unsafe static global::std.fm* adn(global::std.fs* h, global::std.fm* p)
+	internal unsafe static global::std.fm* UShortVectorBegin(global::std.fs* h, global::std.fm* p)
 	{
 		ushort* ptr = (ushort*)(*(int*)((byte*)h + 4));
 		*(int*)p = 0;
@@ -1568,7 +1568,7 @@ internal partial class Module1
 		return p;
 	}
 
-	internal unsafe static global::std.fm* ado(global::std.fs* h, global::std.fm* p)
+	internal unsafe static global::std.fm* UShortVectorEnd(global::std.fs* h, global::std.fm* p)
 	{
 		ushort* ptr = (ushort*)(*(int*)((byte*)h + 8));
 		*(int*)p = 0;
@@ -1595,7 +1595,7 @@ internal partial class Module1
 		delete(_Ptr);
 	}
 
-	internal unsafe static global::std.fn* adw(global::std.ft* h, global::std.fn* p)
+	internal unsafe static global::std.fn* ByteVectorBegin(global::std.ft* h, global::std.fn* p)
 	{
 		byte* ptr = (byte*)(*(int*)((byte*)h + 4));
 		*(int*)p = 0;
@@ -1608,7 +1608,7 @@ internal partial class Module1
 		return p;
 	}
 
-	internal unsafe static global::std.fn* adx(global::std.ft* h, global::std.fn* p)
+	internal unsafe static global::std.fn* ByteVectorEnd(global::std.ft* h, global::std.fn* p)
 	{
 		byte* ptr = (byte*)(*(int*)((byte*)h + 8));
 		*(int*)p = 0;
@@ -1678,7 +1678,7 @@ internal partial class Module1
 		return (byte)result != 0;
 	}
 
-	internal unsafe static uint aep(global::std.fr* h)
+	internal unsafe static uint SByteVectorCapacity(global::std.fr* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
@@ -1711,7 +1711,7 @@ internal partial class Module1
 		return (int)_Count + _Ptr;
 	}
 
-	internal unsafe static uint aer(global::std.fs* h)
+	internal unsafe static uint UShortVectorCapacity(global::std.fs* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
@@ -1749,7 +1749,7 @@ internal partial class Module1
 		return 2147483647u;
 	}
 
-	internal unsafe static uint aeu(global::std.ft* h)
+	internal unsafe static uint ByteVectorCapacity(global::std.ft* h)
 	{
 		uint num = (uint)(*(int*)((byte*)h + 4));
 		int num2;
