@@ -350,7 +350,7 @@ Partial Public Class UCSafetyDevice
     ''' in RadioGroup1_SelectedIndexChanged must match the item values. If two presets hold the
     ''' same four bytes, the first one checked wins.
     ''' </summary>
-    Private Function PiCheckPresetColors() As Integer
+    Private Sub PiCheckPresetColors()
         If PiCheckSlidersForPresetColor(CSafetyDevice.RGB_RED) Then
             Me.RadioGroup1.SelectedIndex = 0
         ElseIf PiCheckSlidersForPresetColor(CSafetyDevice.RGB_CIVICWHITE) Then
@@ -368,7 +368,7 @@ Partial Public Class UCSafetyDevice
         Else
             Me.RadioGroup1.SelectedIndex = -1
         End If
-    End Function
+    End Sub
 
     Private Function PiCheckSlidersForPresetColor(ByVal Clr() As Byte) As Boolean
         ' All four channels must match, including needle intensity. And evaluates every
